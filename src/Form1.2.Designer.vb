@@ -1,0 +1,66 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 条件TabCtr As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents メニューバーStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents ファイルMnItm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents 終了ToolStrpBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents 底幅TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents 璧高TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape12 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents 盛NNumUpDwn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents 前ＮNumUpDwn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents 載荷3TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents 盛高TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents 天幅TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents LineShape17 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape16 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape15 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents 背ＮLbl As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents 土質名TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents 土種別CmbBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents 開くToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 保存ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 保存ToolStrpBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents γTxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents φTxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ＣTxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ｑａTxtBox As System.Windows.Forms.TextBox
+
+End Class
