@@ -3,6 +3,7 @@ Partial Public Class Form1
 
     '解析結果用データ表の定義
     Public 土圧解析Table As DataTable
+    Public 土圧解析Row As DataRow
     '解析対象の定義
 
     'Windows フォーム デザイナーで必要です。

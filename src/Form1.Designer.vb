@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -2877,4 +2878,55 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents LineShape21 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape22 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape23 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape24 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape25 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape26 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape27 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape28 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape29 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape30 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape31 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape32 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape33 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape34 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape35 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape39 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents バージョン情報ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ヘルプToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 印刷ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 印刷プレビューToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 計算ToolStripButton1 As System.Windows.Forms.ToolStripButton
 End Class

@@ -7,6 +7,8 @@ Partial Public Class Form1
     ''' </summary>
     Public 荷重集計Table As DataTable
     Public 応力荷重集計Table As DataTable
+    Public 荷重集計Row As DataRow
+    Public 応力荷重集計Row As DataRow
     ''' <summary>
     ''' Read by DataGet only. It must not be Nothing when DataGet runs.
     ''' </summary>
