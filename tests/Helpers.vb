@@ -4,10 +4,19 @@
 Module 画面操作
 
     ''' <summary>
+    ''' Module2～Module4 が書き込む既定の Form1。
+    ''' </summary>
+    ReadOnly Property 既定の画面 As Form1
+        Get
+            Return 重力式擁壁.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    ''' <summary>
     ''' 既定の Form1 を表示し（Load が走る）、新規の状態にして返す。
     ''' </summary>
     Function 画面を開く() As Form1
-        Dim 画面 As Form1 = 重力式擁壁.My.MyProject.Forms.Form1
+        Dim 画面 As Form1 = 既定の画面
         画面.Show()
         画面.新規ToolStripButton1.PerformClick()
         Return 画面
