@@ -87,7 +87,6 @@ Partial Module Module4
                 せん断応力度検討描画(計算条件, 計算結果, e)
                 ' False ends the job; resetting the counter makes the next job start at the cover.
                 e.HasMorePages = False
-                e.Graphics.Dispose()
                 印刷項目 = 1
 
         End Select
