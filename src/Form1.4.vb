@@ -14,13 +14,13 @@ Partial Public Class Form1
     Private Const 旧形式フィルタ As String = "旧形式データ(*.dat)|*.dat"
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        '結果表の作成
         ' 読み取り専用の表に追加用の行は出さない（Mono では出ると行が欠ける）。また Mono は隠れたタブの DataGridView の
         ' ハンドルを作る時に列を作り直して幅と書式を消すので、先に作っておく。
         For Each 表 As DataGridView In New DataGridView() {荷重集計DataGridw, 応力荷重集計DataGridw, 土圧解析DataGrdVw}
             表.AllowUserToAddRows = False
             表.Handle.ToInt32()
         Next
+        '結果表の作成
         荷重集計Table = New DataTable
         応力荷重集計Table = New DataTable
         土圧解析Table = New DataTable
