@@ -156,7 +156,7 @@ Partial Public Class Form1
         Else
             計算条件.地震荷重.地域区分 = 地域区分CmbBox.SelectedIndex
         End If
-        If 計算条件.地震荷重.κh < 0 Then
+        If CSng(水平震度TxtBox.Text) < 0 Then
             MsgBox("設計水平震度が０未満になっています。", vbExclamation)
             地域区分CmbBox.Focus()   '簡便的にフォーカスを移しているがこれでいいのかな？？
             Exit Function

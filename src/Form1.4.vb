@@ -232,6 +232,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub 印刷プレビュー(ByVal sender As Object, ByVal e As System.EventArgs) Handles 印刷プレビューToolStripMenuItem1.Click, 印刷プレビューToolStripButton1.Click
         If Not 計算処理() Then Exit Sub
+        ' Mono は前の印刷の PrintController を残す。プレビューでは空にして、プレビュー用のものを入れさせる。
+        PrintDocument1.PrintController = Nothing
         Using ダイアログ As New PrintPreviewDialog
             ダイアログ.Document = PrintDocument1
             ダイアログ.ShowDialog()
@@ -240,6 +242,8 @@ Partial Public Class Form1
 
     Private Sub 印刷(ByVal sender As Object, ByVal e As System.EventArgs) Handles 印刷ToolStripMenuItem1.Click, 印刷ToolStripButton1.Click
         If Not 計算処理() Then Exit Sub
+        ' 前のプレビューの PrintController が残らないよう、プリンターに出すものに戻す（Nothing では Mono が落ちる）。
+        PrintDocument1.PrintController = New Printing.StandardPrintController
         Using ダイアログ As New PrintDialog
             ダイアログ.Document = PrintDocument1
             If ダイアログ.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()

@@ -395,9 +395,14 @@ Module Module2
         Else
             Sistart = 0
         End If
-        ' Near 90° the end is fixed at 90 rather than MaxIdx + 10.
+        ' Near 90° the list ends at the trial shown as 90°. 土圧計算 computes up to it (in Single
+        ' arithmetic sometimes one more), so every listed row is filled.
         If ωamax > 80 Then
-            Siend = 90
+            Siend = 計算結果.主働土圧.MaxIdx
+            Do Until (CShort(計算結果.主働土圧.楔土圧(Siend).ω * (180 / Pai)) >= 90)
+                Siend += 1
+            Loop
+            Siend += 1
         Else
             Siend = 計算結果.主働土圧.MaxIdx + 10
         End If

@@ -6,8 +6,7 @@
 ''' </summary>
 Module Module3
     ''' <summary>
-    ''' Set to the X pixel where the closing embankment top line ends, but only when the embankment
-    ''' is drawn. When there is no embankment it keeps its previous value.
+    ''' Set to the X pixel where the closing top line ends, with or without the embankment.
     ''' </summary>
     Public 図形右端座標 As Integer
 
@@ -175,6 +174,7 @@ Module Module3
                 B.X = A.X + (Width - MarginX - A.X) / 2
                 B.Y = A.Y
                 MyGraphics.DrawLine(KeyPen, A, B)
+                図形右端座標 = B.X
             End If
 
             '-----------------------------

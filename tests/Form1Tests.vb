@@ -94,6 +94,19 @@ Public Class 画面の仕事
     End Sub
 
     <Fact>
+    Public Sub 負の水平震度は入力した値で断り正しい値にすれば計算する()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        画面.地震規模CmbBox.SelectedIndex = 3                 '任意値
+        画面.水平震度TxtBox.Text = "-0.1"
+        Assert.NotNull(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
+        Assert.Equal("", 画面.躯体重量Lbl.Text)
+        画面.水平震度TxtBox.Text = "0.2"
+        Assert.Null(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
+        Assert.Equal("69.000", 画面.躯体重量Lbl.Text)
+    End Sub
+
+    <Fact>
     Public Sub 保存して新規にし開き直すと同じ入力に戻る()
         Dim 画面 As Form1 = 画面を開く()
         Dim ファイル As String = IO.Path.GetTempFileName()

@@ -58,6 +58,19 @@ Public Class 計算の規則
     End Sub
 
     <Fact>
+    Public Sub 最大土圧が80度を超えると土圧解析表は90度の試行で終わる()
+        ' φ = 75° では最大が 83° で、表は 75° から 90° の行まで。
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        画面.φTxtBox.Text = "75"
+        Assert.Null(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
+        With 画面.土圧解析Table
+            Assert.Equal(90S, .Rows(.Rows.Count - 1)(0))
+        End With
+        Assert.Contains(画面.τm判定Lbl.Text, {"ＯＫ", "ＮＧ"})
+    End Sub
+
+    <Fact>
     Public Sub 転倒と支持力の許容値は地震時に広がり反力は三角形分布になる()
         ' ΣV = 80、B = 1.5、e = 0.3（B/6 と B/3 の間）、d = 0.45 → q1 = 2ΣV/(3d) = 118.5、q2 = 0
         Dim 条件 As Class1.計算条件

@@ -5,10 +5,10 @@ Imports System.Reflection
 ''' </summary>
 Public Class 計算書の印刷
 
-    <Fact>
-    Public Sub 計算の後で計算書の14ページを描き14ページ目で終わる()
-        Dim 画面 As Form1 = 画面を開く()
-        典型例を入力(画面)
+    ''' <summary>
+    ''' 計算開始の後、14 ページを一枚の画像に順に描き、ページごとに 確認(ページ, 紙, e) を呼ぶ。
+    ''' </summary>
+    Private Sub 計算して計算書を描く(ByVal 画面 As Form1, ByVal 確認 As Action(Of Integer, Bitmap, Printing.PrintPageEventArgs))
         画面.計算ToolStripButton1.PerformClick()
         ' PrintDocument1.PrintPage と同じく、画面の 計算条件 と 計算結果 を渡す。
         Dim 非公開 As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -17,13 +17,42 @@ Public Class 計算書の印刷
 
         Using 紙 As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(紙)
             For ページ As Integer = 1 To 14
+                g.Clear(Color.White)
                 Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings)
                 PirntDocSet(条件, 結果, 画面.PrintDocument1, e)
-                Assert.Equal(ページ < 14, e.HasMorePages)
-                ' ページの Graphics は印刷する側のもの。描いた後も使えること。
-                g.Clear(Color.White)
+                確認(ページ, 紙, e)
             Next
         End Using
     End Sub
+
+    <Fact>
+    Public Sub 計算の後で計算書の14ページを描き14ページ目で終わる()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        ' ページの Graphics は印刷する側のもの。描いた後も次のページで使えること。
+        計算して計算書を描く(画面, Sub(ページ, 紙, e) Assert.Equal(ページ < 14, e.HasMorePages))
+    End Sub
+
+    <Fact>
+    Public Sub 盛土の無い横長の擁壁も3ページ目に形状と参考文献を描く()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        画面.璧高TxtBox.Text = "1"
+        計算して計算書を描く(画面, Sub(ページ, 紙, e)
+                               If ページ <> 3 Then Exit Sub
+                               ' 形状の図は余白の上から 60 mm、参考文献は 200 mm の所から描く。
+                               Assert.True(黒い画素がある(紙, New Rectangle(100, 100 + 240, 650, 150)))
+                               Assert.True(黒い画素がある(紙, New Rectangle(100, 100 + 787, 650, 40)))
+                           End Sub)
+    End Sub
+
+    Private Function 黒い画素がある(ByVal 紙 As Bitmap, ByVal 範囲 As Rectangle) As Boolean
+        For y As Integer = 範囲.Top To 範囲.Bottom - 1
+            For x As Integer = 範囲.Left To 範囲.Right - 1
+                If 紙.GetPixel(x, y).GetBrightness() < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
 
 End Class
