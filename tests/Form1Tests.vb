@@ -96,14 +96,19 @@ Public Class 画面の仕事
     <Fact>
     Public Sub 負の水平震度は入力した値で断り正しい値にすれば計算する()
         Dim 画面 As Form1 = 画面を開く()
-        典型例を入力(画面)
-        画面.地震規模CmbBox.SelectedIndex = 3                 '任意値
-        画面.水平震度TxtBox.Text = "-0.1"
-        Assert.NotNull(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
-        Assert.Equal("", 画面.躯体重量Lbl.Text)
-        画面.水平震度TxtBox.Text = "0.2"
-        Assert.Null(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
-        Assert.Equal("69.000", 画面.躯体重量Lbl.Text)
+        Try
+            典型例を入力(画面)
+            画面.地震規模CmbBox.SelectedIndex = 3                 '任意値
+            画面.水平震度TxtBox.Text = "-0.1"
+            Assert.NotNull(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
+            Assert.Equal("", 画面.躯体重量Lbl.Text)
+            画面.水平震度TxtBox.Text = "0.2"
+            Assert.Null(ダイアログを閉じる(Sub() 画面.計算開始ToolStripMenuItem.PerformClick()))
+            Assert.Equal("69.000", 画面.躯体重量Lbl.Text)
+        Finally
+            ' 失敗しても負の κh を残さない（残ると後のテストの計算開始がメッセージで止まる）。次は新しい既定の画面を使う。
+            画面.Close()
+        End Try
     End Sub
 
     <Fact>
