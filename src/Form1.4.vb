@@ -220,6 +220,13 @@ Partial Public Class Form1
         PirntDocSet(計算条件, 計算結果, sender, e)
     End Sub
 
+    ''' <summary>
+    ''' 途中で取り消されたり失敗したりした印刷の後も、次の印刷は表紙から始める。
+    ''' </summary>
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        印刷項目 = 1
+    End Sub
+
     Private Sub 印刷設定(ByVal sender As Object, ByVal e As System.EventArgs) Handles 印刷設定ToolStripMenuItem1.Click
         Using ダイアログ As New PageSetupDialog
             ダイアログ.Document = PrintDocument1

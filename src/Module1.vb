@@ -11,7 +11,7 @@ Public Module Module1
         Dim FN As Integer = FreeFile()
         BinaryRead = True
 
-        Dim NewFileStream As System.IO.FileStream
+        Dim NewFileStream As System.IO.FileStream = Nothing
         Dim BinReader As System.IO.BinaryReader
 
         計算条件 = Nothing
@@ -89,11 +89,13 @@ Public Module Module1
                 計算条件.Con.γｃ = BinReader.ReadSingle
 
                 ' PeekChar returns -1 at end of stream, so an older file may stop right after γc.
-                ' Then the name is Nothing and the seismic fields and σck are not assigned here.
+                ' Then the name is Nothing, the seismic fields are not assigned here, and σck
+                ' takes the same fallback 18 as below.
                 If BinReader.PeekChar <> -1 Then
                     計算条件.擁壁名称 = BinReader.ReadString
                 Else
                     計算条件.擁壁名称 = Nothing
+                    計算条件.Con.σck = 18
                     GoTo Label1
                 End If
 
@@ -127,6 +129,7 @@ Label1:
             BinReader.Dispose()
 
         Catch ex As Exception
+            If NewFileStream IsNot Nothing Then NewFileStream.Close()      '途中で失敗してもファイルを閉じる
             Beep()
             MessageBox.Show(ex.Message)
             ' A read past the end, such as a truncated current-layout file, also ends here, and
@@ -146,7 +149,7 @@ Label1:
     Public Function BinaryWrite(ByRef 計算条件 As Class1.計算条件, ByVal fileName As String, ByVal 別名flg As Boolean) As Boolean
         BinaryWrite = True
 
-        Dim NewFileStream As System.IO.FileStream
+        Dim NewFileStream As System.IO.FileStream = Nothing
         Dim BinWriter As System.IO.BinaryWriter
 
         Try
@@ -198,6 +201,7 @@ Label1:
             BinWriter.Dispose()
 
         Catch ex As Exception
+            If NewFileStream IsNot Nothing Then NewFileStream.Close()      '途中で失敗してもファイルを閉じる
             Beep()
             MessageBox.Show(ex.Message)
             BinaryWrite = False

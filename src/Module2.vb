@@ -60,7 +60,7 @@ Module Module2
         Pai = CSng(Math.Atan(1) * 4)                'πの算定（ラジアン）ラジアン係数
         θ = CSng(Math.Atan(計算条件.擁壁形状.背Ｎ / 1))                 'Θ角度の算定（ラジアン）
         θ1 = CSng(Math.Atan(1 / 計算条件.擁壁形状.盛Ｎ))
-        ' Static (κh = 0) uses δ = 2φ/3 and ω3 = 0, and ω4 stays 0, so trials start at φ. Seismic
+        ' Static (κh = 0) uses δ = 2φ/3 and ω3 = 0, and from φ = 1° ω4 stays 0, so trials start at φ. Seismic
         ' uses δ = φ/2 and ω3 = atan κh, and trials start ω4 whole degrees lower. κh = 0.2 gives
         ' ω3 ≈ 11.31° and ω4 = 11. For φ = 30°, δ is 20° static and 15° seismic.
         Sita = 計算条件.裏込土.φ * (Pai / 180)      '内部摩擦角の算定（ラジアン）
@@ -73,6 +73,9 @@ Module Module2
             ω3 = CSng(Math.Atan(計算条件.地震荷重.κh))
             ω4 = CSng(Math.Floor(ω3 * (180 / Pai)))
         End If
+        ' Below φ = ω4 + 1 the start would fall under 1°: ω4 is lowered so the first trial lies
+        ' between 1° and 2°, the wedge stays finite and the trials fit the 90 slots.
+        ω4 = Math.Min(ω4, CSng(Math.Floor(計算条件.裏込土.φ)) - 1)
         '
         φb = CSng(2 * 計算条件.裏込土.ｃ / 計算条件.裏込土.γ * Math.Tan(((45 * (Pai / 180)) + (Sita / 2))))
         '
@@ -546,11 +549,11 @@ Module Module2
             End If
         End If
         ' 指針 = 0 takes cohesion over the full base B, and any other value uses the effective width
-        ' B − 2e. Fs = (ΣV·μ + width·Cb)/ΣH, and it must reach 1.5 static and 1.2 seismic.
+        ' B − 2|e|. Fs = (ΣV·μ + width·Cb)/ΣH, and it must reach 1.5 static and 1.2 seismic.
         If 計算条件.指針 = 0 Then
             計算結果.安定結果.Fs = ((計算結果.荷重集計.ΣV * 計算条件.支持地盤.μ) + 計算条件.擁壁形状.底幅 * 計算条件.支持地盤.Ｃb) / 計算結果.荷重集計.ΣH
         Else
-            計算結果.安定結果.Be = 計算条件.擁壁形状.底幅 - (2 * 計算結果.安定結果.e)
+            計算結果.安定結果.Be = 計算条件.擁壁形状.底幅 - (2 * Math.Abs(計算結果.安定結果.e))
             計算結果.安定結果.Fs = (計算結果.荷重集計.ΣV * 計算条件.支持地盤.μ + 計算結果.安定結果.Be * 計算条件.支持地盤.Ｃb) / 計算結果.荷重集計.ΣH
         End If
         If 計算条件.地震荷重.κh = 0 Then                '静止時
@@ -602,7 +605,8 @@ Module Module2
             計算結果.安定結果.q1 = (計算結果.荷重集計.ΣV / 計算条件.擁壁形状.底幅) * (1 + (6 * 計算結果.安定結果.e / 計算条件.擁壁形状.底幅)) '( +符号）
             計算結果.安定結果.q2 = (計算結果.荷重集計.ΣV / 計算条件.擁壁形状.底幅) * (1 - (6 * 計算結果.安定結果.e / 計算条件.擁壁形状.底幅)) '（-符号）
         ElseIf Math.Abs(計算結果.安定結果.e) <= 計算条件.擁壁形状.底幅 / 3 Then           '反力が三角形分布と仮定して求める。
-            ' Triangular pressure: q = 2ΣV/(3d). At e = B/3 we have d = B/6, and this equals
+            ' Triangular pressure: q = 2ΣV/(3d), with d from the loaded edge: the toe, or B − d from
+            ' the heel when e < 0. At e = B/3 we have d = B/6, and this equals
             ' 4ΣV/B, so it meets the next case without a jump. B = 1.5 and ΣV = 80 give 213.33
             ' either way.
             If 計算結果.安定結果.e > 0 Then
@@ -610,7 +614,7 @@ Module Module2
                 計算結果.安定結果.q2 = 0
             Else
                 計算結果.安定結果.q1 = 0
-                計算結果.安定結果.q2 = ((2 * 計算結果.荷重集計.ΣV) / (3 * 計算結果.荷重集計.d))         '（-符号）
+                計算結果.安定結果.q2 = ((2 * 計算結果.荷重集計.ΣV) / (3 * (計算条件.擁壁形状.底幅 - 計算結果.荷重集計.d)))         '（-符号）
             End If
         Else                                            '踵先の反力は０とする。
             ' Beyond B/3 the edge value is held at 4ΣV/B.
@@ -922,7 +926,7 @@ Module Module2
                 Form1.σc1判定Lbl.Text = "ＯＫ"
             Else
                 Form1.σc1Lbl.ForeColor = Color.Red
-                Form1.σc1Lbl.Text = Format(計算結果.壁応力度.σc1, "#,##0.000")
+                Form1.σc1Lbl.Text = Format(σc1, "#,##0.000")
                 Form1.σc1判定式Lbl.ForeColor = Color.Red
                 Form1.σc1判定式Lbl.Text = "＞"
                 Form1.σc1aLbl.ForeColor = Color.Red

@@ -54,6 +54,7 @@ Module Module3
 
         'キャプチャー初期設定
         MyGraphics = Form1.図形描画PictBox.CreateGraphics '描画先を作成
+        MyGraphics.Dispose() ' Both paths below draw on a new bitmap instead.
 
         Dim DataRange As String
         If NewFlg = True Then
@@ -65,6 +66,10 @@ Module Module3
             End With
             MyGraphics.Clear(Color.White) '図形を白で塗りつぶす
 
+            KeyPen.Dispose()
+            ErrorPen.Dispose()
+            MyFont.Dispose()
+            StrFmt.Dispose()
             MyGraphics.Dispose() '位置指定終了
             NewFlg = False
 
@@ -601,6 +606,9 @@ Module Module3
             '擁壁盛土上載荷重のｑⅢがあるとき-----------------------------------
 
             If 計算条件.擁壁形状.盛高 > 0 And 計算条件.上載荷重.qⅢ > 0 Then
+                ' The qⅠ and qⅡ parts clear the caps, so the start arrow is set again here.
+                ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
+                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
                 '寸法線①
                 A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
                 A.Y = Height - MarginY - (計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) * Scale

@@ -306,7 +306,7 @@ Partial Module Module4
                 str = "2×" & Format(計算結果.荷重集計.ΣV, "#,##0.000")
                 e.Graphics.DrawString(str, f22, Brushes.Black, pt1, sf)
                 sf.LineAlignment = StringAlignment.Near
-                str = "3×" & Format(計算結果.荷重集計.d, "#,##0.000")
+                str = "3×" & Format(計算条件.擁壁形状.底幅 - 計算結果.荷重集計.d, "#,##0.000")
                 e.Graphics.DrawString(str, f22, Brushes.Black, pt1, sf)
                 sf.Alignment = StringAlignment.Near
                 sf.LineAlignment = StringAlignment.Center

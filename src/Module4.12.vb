@@ -70,7 +70,7 @@ Partial Module Module4
         '作画基点
         Dim Ha = Kz.璧高 + Kz.盛高
         ' The added 1.0 is the 1 m of fill crest drawn past the slope.
-        Dim La As Single = Kz.盛高 * Kz.前Ｎ + Kz.天幅 + Kz.平坦 + Kz.盛高 * Kz.盛Ｎ + 1.0
+        Dim La As Single = Kz.璧高 * Kz.前Ｎ + Kz.天幅 + Kz.平坦 + Kz.盛高 * Kz.盛Ｎ + 1.0
         ' Scale_l is page units per metre. It fits the height Ha into the margin height less the
         ' 160 mm kept for the stress diagram and formula text.
         Scale_l = (e.MarginBounds.Height - (100 + 10 + Ksz + 30) / 0.254!) / Ha
@@ -618,6 +618,7 @@ Partial Module Module4
         pn_gs.Dispose()
         pn_gt.Dispose()
         pn_gw.Dispose()
+        fn18.Dispose()
         fn14.Dispose()
         fn11.Dispose()
         fn10.Dispose()

@@ -311,7 +311,7 @@ Partial Module Module4
 
         temp_strF.Alignment = StringAlignment.Near
         temp_strF.LineAlignment = StringAlignment.Center
-        temp_strPrint = Strings.Format(計算結果.壁応力度.σc1, "#,##0.000") & "mm2"
+        temp_strPrint = Strings.Format(計算結果.壁応力度.σc1, "#,##0.000") & "N/mm2"
         temp_charPos.X = temp_charPos.X + temp_strFont.Size
         e.Graphics.DrawString(temp_strPrint, temp_strFont, Brushes.Black, temp_charPos.X, temp_charPos.Y, temp_strF)
 
@@ -366,7 +366,7 @@ Partial Module Module4
 
         temp_strF.Alignment = StringAlignment.Near
         temp_strF.LineAlignment = StringAlignment.Center
-        temp_strPrint = Strings.Format(計算結果.壁応力度.σc2, "#,##0.000") & "mm2"
+        temp_strPrint = Strings.Format(計算結果.壁応力度.σc2, "#,##0.000") & "N/mm2"
         temp_charPos.X = temp_charPos.X + temp_strFont.Size
         e.Graphics.DrawString(temp_strPrint, temp_strFont, Brushes.Black, temp_charPos.X, temp_charPos.Y, temp_strF)
 

@@ -521,7 +521,7 @@ Partial Module Module4
         sf.LineAlignment = StringAlignment.Center
         p.X = e.PageSettings.Margins.Left + 59.055115F
         p.Y = p.Y + 59.055115F
-        e.Graphics.DrawString(str, f1, ss, p)
+        e.Graphics.DrawString(str, f1, ss, p, sf)
 
         Black_1.Dispose()
         f1.Dispose()

@@ -303,7 +303,7 @@ Partial Module Module4
         表示位置.Y = 終点.Y
         ' The text runs on from the right end of the 2c/γ fraction. The φ/2 bar below starts at a
         ' fixed X chosen to follow it, so changing this text or the font means moving that bar.
-        e.Graphics.DrawString("・ｔａｎ（４５°＋", Font本文, Brushes.Black, 表示位置, Format本文)
+        e.Graphics.DrawString("・tan(45°＋", Font本文, Brushes.Black, 表示位置, Format本文)
         始点.X = e.PageSettings.Margins.Left + 334.64566F
         終点.X = e.PageSettings.Margins.Left + 374.01575F
         e.Graphics.DrawLine(G_Pen, 始点, 終点)

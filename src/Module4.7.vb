@@ -254,6 +254,7 @@ Partial Module Module4
         Font_A3_B.Dispose()
         Font_14.Dispose()
         Font_11.Dispose()
+        Font_10.Dispose()
         sf.Dispose()
     End Sub
 

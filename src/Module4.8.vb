@@ -399,9 +399,9 @@ Partial Module Module4
             str = "＝ Ｂ－２・ｅ"
             e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
 
-            ' Be = B − 2e. With B = 1.800 and e = 0.300, Be is 1.200. The value printed below
+            ' Be = B − 2|e|. With B = 1.800 and e = ±0.300, Be is 1.200. The value printed below
             ' comes from 安定結果, not from this string.
-            str = "＝" & Format(計算条件.擁壁形状.底幅, "#,##0.000") & "－2×" & Format(計算結果.荷重集計.e, "#,##0.000")
+            str = "＝" & Format(計算条件.擁壁形状.底幅, "#,##0.000") & "－2×" & Format(Math.Abs(計算結果.荷重集計.e), "#,##0.000")
             pos.Y = pos.Y + font11.GetHeight + 15
             e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
 
@@ -409,6 +409,14 @@ Partial Module Module4
             pos.Y = pos.Y + font11.GetHeight + 15
             e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
         End If
+
+        pen.Dispose()
+        font20.Dispose()
+        font16.Dispose()
+        font14.Dispose()
+        font11.Dispose()
+        font10.Dispose()
+        sf.Dispose()
     End Sub
 
 

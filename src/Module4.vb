@@ -2,12 +2,11 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 
 Partial Module Module4
-    Public Sub PirntDocSet(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+    ' The page position survives between calls. Form1's BeginPrint sets it back to 1, so a job that
+    ' ended early, cancelled or failed, still leaves the next job starting at the cover.
+    Friend 印刷項目 As Short = 1
 
-        ' Static, so the page position survives between calls and between print jobs. It returns
-        ' to 1 only after page 14, so a job that ends earlier leaves the next job starting
-        ' mid-sequence.
-        Static 印刷項目 As Short = 1
+    Public Sub PirntDocSet(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias

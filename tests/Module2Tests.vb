@@ -55,6 +55,14 @@ Public Class 計算の規則
         Assert.Equal(Pmax * Math.Cos(Math.PI / 9), 結果.主働土圧.Pah, 3)
         Assert.Equal(1.0F, 結果.主働土圧.Ya, 4)
         Assert.Equal(1.5F, 結果.主働土圧.Xa, 4)
+
+        ' 地震時に φ が atan κh（κh = 0.2 で 11.3°）を下回っても、試行は 1° から 90° までに収まる
+        条件.地震荷重.κh = 0.2
+        条件.裏込土.φ = 10
+        条件.裏込土.ｃ = 10
+        Assert.True(土圧計算(条件, 結果))
+        Assert.Equal(1.0F, CSng(結果.主働土圧.楔土圧(0).ω * 180 / Math.PI), 3)
+        Assert.InRange(結果.主働土圧.楔土圧(結果.主働土圧.MaxIdx).P, 1.0F, 100.0F)
     End Sub
 
     <Fact>
@@ -94,6 +102,13 @@ Public Class 計算の規則
         Assert.Equal("ＯＫ", 既定の画面.転倒判定Lbl.Text)
         Assert.Equal("ＯＫ", 既定の画面.反力判定Lbl.Text)
         Assert.Equal("ＯＫ", 既定の画面.滑動判定Lbl.Text)           'Fs = 2.0 ≧ 1.2
+
+        ' 合力が踵側（e < 0）なら踵からの距離 B − d = 0.45 で q2 = 118.5
+        結果.荷重集計.d = 1.05
+        結果.荷重集計.e = -0.3
+        判定結果表示(条件, 結果)
+        Assert.Equal(0.0F, 結果.安定結果.q1)
+        Assert.Equal(118.5185F, 結果.安定結果.q2, 3)
     End Sub
 
     <Fact>
@@ -112,6 +127,9 @@ Public Class 計算の規則
         条件.指針 = 1
         判定結果表示(条件, 結果)
         Assert.Equal((40 + 11) / 20.0F, 結果.安定結果.Fs, 4)      'Be = 1.5 − 2×0.2
+        結果.荷重集計.e = -0.2
+        判定結果表示(条件, 結果)
+        Assert.Equal((40 + 11) / 20.0F, 結果.安定結果.Fs, 4)      '踵側でも Be = 1.5 − 2×0.2
     End Sub
 
     <Fact>

@@ -46,6 +46,60 @@ Public Class 計算書の印刷
                            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub 低く前勾配の大きい擁壁も12ページ目の図を右の余白の内に描く()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        画面.璧高TxtBox.Text = "1"
+        画面.前ＮNumUpDwn.Value = 1D
+        計算して計算書を描く(画面, Sub(ページ, 紙, e)
+                               ' 図は余白の上から 80 ～ 500 の間。その右の余白に線が出ないこと。
+                               If ページ = 12 Then Assert.False(黒い画素がある(紙, New Rectangle(e.MarginBounds.Right + 3, 180, 90, 420)))
+                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 粘着高の式のtanの文字はφ_2の分数線にかからない()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        計算して計算書を描く(画面, Sub(ページ, 紙, e)
+                               If ページ <> 6 Then Exit Sub
+                               ' φ/2 の分数線は余白の左から 334.6 ～ 374.0。その行で線の手前 10 単位に文字が無いこと。
+                               For y As Integer = 600 To 1000
+                                   If 黒い画素がある(紙, New Rectangle(100 + 340, y, 30, 1)) AndAlso Not 黒い画素がある(紙, New Rectangle(100 + 380, y, 10, 1)) Then
+                                       Assert.False(黒い画素がある(紙, New Rectangle(100 + 324, y - 8, 10, 16)))
+                                       Exit Sub
+                                   End If
+                               Next
+                               Assert.True(False, "φ/2 の分数線が無い")
+                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub 途中で取り消した印刷の後も次の印刷は表紙から14ページ()
+        Dim 画面 As Form1 = 画面を開く()
+        典型例を入力(画面)
+        画面.計算ToolStripButton1.PerformClick()
+        Dim ページ数 As Integer = 0
+        Dim 取り消す As Boolean = True
+        Dim 数える As Printing.PrintPageEventHandler = Sub(s, e)
+                                                      ページ数 += 1
+                                                      If 取り消す AndAlso ページ数 = 3 Then e.Cancel = True
+                                                  End Sub
+        AddHandler 画面.PrintDocument1.PrintPage, 数える
+        Try
+            画面.PrintDocument1.PrintController = New Printing.PreviewPrintController
+            画面.PrintDocument1.Print()
+            Assert.Equal(3, ページ数)
+            ページ数 = 0
+            取り消す = False
+            画面.PrintDocument1.Print()
+            Assert.Equal(14, ページ数)
+        Finally
+            RemoveHandler 画面.PrintDocument1.PrintPage, 数える
+        End Try
+    End Sub
+
     Private Function 黒い画素がある(ByVal 紙 As Bitmap, ByVal 範囲 As Rectangle) As Boolean
         For y As Integer = 範囲.Top To 範囲.Bottom - 1
             For x As Integer = 範囲.Left To 範囲.Right - 1
