@@ -30,7 +30,7 @@ Partial Public Class Form1
 
         '選択肢の設定（並び順が保存される番号になる）
         指針CmbBox.Items.AddRange(New String() {"平成11年", "平成24年"})
-        ' 最後の項目（任意値）は Module4.3 が地盤種別と地域区分を＊で印字する目印。
+        ' 最後の項目（任意値）は Module4.計算条件描画２ が地盤種別と地域区分を＊で印字する目印。
         地震規模CmbBox.Items.AddRange(New String() {"常時", "レベル1地震動", "レベル2地震動", "任意値"})
         地盤種別CmbBox.Items.AddRange(New String() {"Ⅰ種地盤", "Ⅱ種地盤", "Ⅲ種地盤"})
         地域区分CmbBox.Items.AddRange(New String() {"A地域", "B地域", "C地域"})
