@@ -44,17 +44,17 @@ Public Class Class1
     Public Structure 形状
         Public 天幅 As Single
         Public 底幅 As Single
-        Public 璧高 As Single
+        Public 壁高 As Single
         Public 前Ｎ As Single
         Public 背Ｎ As Single
         Public 平坦 As Single
         Public 盛高 As Single
         Public 盛Ｎ As Single
 
-        Public Sub DataSet(ByVal 天幅 As Single, ByVal 底幅 As Single, ByVal 璧高 As Single, ByVal 前Ｎ As Single, ByVal 背Ｎ As Single, ByVal 平坦 As Single, ByVal 盛高 As Single, ByVal 盛Ｎ As Single)
+        Public Sub DataSet(ByVal 天幅 As Single, ByVal 底幅 As Single, ByVal 壁高 As Single, ByVal 前Ｎ As Single, ByVal 背Ｎ As Single, ByVal 平坦 As Single, ByVal 盛高 As Single, ByVal 盛Ｎ As Single)
             Me.天幅 = 天幅
             Me.底幅 = 底幅
-            Me.璧高 = 璧高
+            Me.壁高 = 壁高
             Me.前Ｎ = 前Ｎ
             Me.背Ｎ = 背Ｎ
             Me.平坦 = 平坦

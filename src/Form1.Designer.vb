@@ -69,7 +69,7 @@ Partial Class Form1
         Me.Label54 = New System.Windows.Forms.Label
         Me.Label51 = New System.Windows.Forms.Label
         Me.Label47 = New System.Windows.Forms.Label
-        Me.σckTxtbox = New System.Windows.Forms.TextBox
+        Me.σckTxtBox = New System.Windows.Forms.TextBox
         Me.Label48 = New System.Windows.Forms.Label
         Me.Label45 = New System.Windows.Forms.Label
         Me.Label26 = New System.Windows.Forms.Label
@@ -90,7 +90,7 @@ Partial Class Form1
         Me.Label1 = New System.Windows.Forms.Label
         Me.盛高TxtBox = New System.Windows.Forms.TextBox
         Me.天幅TxtBox = New System.Windows.Forms.TextBox
-        Me.璧高TxtBox = New System.Windows.Forms.TextBox
+        Me.壁高TxtBox = New System.Windows.Forms.TextBox
         Me.底幅TxtBox = New System.Windows.Forms.TextBox
         Me.ShapeContainer3 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.LineShape39 = New Microsoft.VisualBasic.PowerPacks.LineShape
@@ -142,7 +142,7 @@ Partial Class Form1
         Me.転倒判定Lbl = New System.Windows.Forms.Label
         Me.転倒条件Lbl = New System.Windows.Forms.Label
         Me.転倒許容式Lbl = New System.Windows.Forms.Label
-        Me.転倒許容値LBl = New System.Windows.Forms.Label
+        Me.転倒許容値Lbl = New System.Windows.Forms.Label
         Me.Label46 = New System.Windows.Forms.Label
         Me.転倒判定式Lbl = New System.Windows.Forms.Label
         Me.偏心判定eLbl = New System.Windows.Forms.Label
@@ -154,7 +154,7 @@ Partial Class Form1
         Me.Label42 = New System.Windows.Forms.Label
         Me.合力作用位置Lbl = New System.Windows.Forms.Label
         Me.Label44 = New System.Windows.Forms.Label
-        Me.荷重集計DataGridw = New System.Windows.Forms.DataGridView
+        Me.荷重集計DataGrdVw = New System.Windows.Forms.DataGridView
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.Label63 = New System.Windows.Forms.Label
         Me.慣性力Lbl = New System.Windows.Forms.Label
@@ -218,7 +218,7 @@ Partial Class Form1
         Me.軸力作用点eLbl = New System.Windows.Forms.Label
         Me.Label78 = New System.Windows.Forms.Label
         Me.Label79 = New System.Windows.Forms.Label
-        Me.応力荷重集計DataGridw = New System.Windows.Forms.DataGridView
+        Me.応力荷重集計DataGrdVw = New System.Windows.Forms.DataGridView
         Me.せん断力Lbl = New System.Windows.Forms.Label
         Me.Label87 = New System.Windows.Forms.Label
         Me.Label84 = New System.Windows.Forms.Label
@@ -274,14 +274,14 @@ Partial Class Form1
         Me.TabPage2.SuspendLayout()
         Me.GroupBox7.SuspendLayout()
         Me.GroupBox6.SuspendLayout()
-        CType(Me.荷重集計DataGridw, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.荷重集計DataGrdVw, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox5.SuspendLayout()
         Me.GroupBox4.SuspendLayout()
         CType(Me.土圧解析DataGrdVw, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage4.SuspendLayout()
         Me.GroupBox10.SuspendLayout()
         Me.GroupBox9.SuspendLayout()
-        CType(Me.応力荷重集計DataGridw, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.応力荷重集計DataGrdVw, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox11.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage3.SuspendLayout()
@@ -750,7 +750,7 @@ Partial Class Form1
         Me.GroupBox1.Controls.Add(Me.Label54)
         Me.GroupBox1.Controls.Add(Me.Label51)
         Me.GroupBox1.Controls.Add(Me.Label47)
-        Me.GroupBox1.Controls.Add(Me.σckTxtbox)
+        Me.GroupBox1.Controls.Add(Me.σckTxtBox)
         Me.GroupBox1.Controls.Add(Me.Label48)
         Me.GroupBox1.Controls.Add(Me.Label45)
         Me.GroupBox1.Controls.Add(Me.Label26)
@@ -771,7 +771,7 @@ Partial Class Form1
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.盛高TxtBox)
         Me.GroupBox1.Controls.Add(Me.天幅TxtBox)
-        Me.GroupBox1.Controls.Add(Me.璧高TxtBox)
+        Me.GroupBox1.Controls.Add(Me.壁高TxtBox)
         Me.GroupBox1.Controls.Add(Me.底幅TxtBox)
         Me.GroupBox1.Controls.Add(Me.ShapeContainer3)
         Me.GroupBox1.Location = New System.Drawing.Point(370, 15)
@@ -948,13 +948,13 @@ Partial Class Form1
         Me.Label47.Text = "N/mm2"
         Me.Label47.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'σckTxtbox
+        'σckTxtBox
         '
-        Me.σckTxtbox.Location = New System.Drawing.Point(211, 482)
-        Me.σckTxtbox.Name = "σckTxtbox"
-        Me.σckTxtbox.Size = New System.Drawing.Size(65, 19)
-        Me.σckTxtbox.TabIndex = 23
-        Me.σckTxtbox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.σckTxtBox.Location = New System.Drawing.Point(211, 482)
+        Me.σckTxtBox.Name = "σckTxtBox"
+        Me.σckTxtBox.Size = New System.Drawing.Size(65, 19)
+        Me.σckTxtBox.TabIndex = 23
+        Me.σckTxtBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label48
         '
@@ -1146,14 +1146,14 @@ Partial Class Form1
         Me.天幅TxtBox.TabIndex = 0
         Me.天幅TxtBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        '璧高TxtBox
+        '壁高TxtBox
         '
-        Me.璧高TxtBox.ImeMode = System.Windows.Forms.ImeMode.Off
-        Me.璧高TxtBox.Location = New System.Drawing.Point(6, 264)
-        Me.璧高TxtBox.Name = "璧高TxtBox"
-        Me.璧高TxtBox.Size = New System.Drawing.Size(65, 19)
-        Me.璧高TxtBox.TabIndex = 1
-        Me.璧高TxtBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.壁高TxtBox.ImeMode = System.Windows.Forms.ImeMode.Off
+        Me.壁高TxtBox.Location = New System.Drawing.Point(6, 264)
+        Me.壁高TxtBox.Name = "壁高TxtBox"
+        Me.壁高TxtBox.Size = New System.Drawing.Size(65, 19)
+        Me.壁高TxtBox.TabIndex = 1
+        Me.壁高TxtBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         '底幅TxtBox
         '
@@ -1370,7 +1370,7 @@ Partial Class Form1
         Me.GroupBox7.Controls.Add(Me.転倒判定Lbl)
         Me.GroupBox7.Controls.Add(Me.転倒条件Lbl)
         Me.GroupBox7.Controls.Add(Me.転倒許容式Lbl)
-        Me.GroupBox7.Controls.Add(Me.転倒許容値LBl)
+        Me.GroupBox7.Controls.Add(Me.転倒許容値Lbl)
         Me.GroupBox7.Controls.Add(Me.Label46)
         Me.GroupBox7.Controls.Add(Me.転倒判定式Lbl)
         Me.GroupBox7.Controls.Add(Me.偏心判定eLbl)
@@ -1655,15 +1655,15 @@ Partial Class Form1
         Me.転倒許容式Lbl.TabIndex = 24
         Me.転倒許容式Lbl.Text = "B/6="
         '
-        '転倒許容値LBl
+        '転倒許容値Lbl
         '
-        Me.転倒許容値LBl.BackColor = System.Drawing.SystemColors.Window
-        Me.転倒許容値LBl.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.転倒許容値LBl.Location = New System.Drawing.Point(257, 73)
-        Me.転倒許容値LBl.Name = "転倒許容値LBl"
-        Me.転倒許容値LBl.Size = New System.Drawing.Size(70, 20)
-        Me.転倒許容値LBl.TabIndex = 23
-        Me.転倒許容値LBl.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.転倒許容値Lbl.BackColor = System.Drawing.SystemColors.Window
+        Me.転倒許容値Lbl.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.転倒許容値Lbl.Location = New System.Drawing.Point(257, 73)
+        Me.転倒許容値Lbl.Name = "転倒許容値Lbl"
+        Me.転倒許容値Lbl.Size = New System.Drawing.Size(70, 20)
+        Me.転倒許容値Lbl.TabIndex = 23
+        Me.転倒許容値Lbl.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label46
         '
@@ -1711,7 +1711,7 @@ Partial Class Form1
         Me.GroupBox6.Controls.Add(Me.Label42)
         Me.GroupBox6.Controls.Add(Me.合力作用位置Lbl)
         Me.GroupBox6.Controls.Add(Me.Label44)
-        Me.GroupBox6.Controls.Add(Me.荷重集計DataGridw)
+        Me.GroupBox6.Controls.Add(Me.荷重集計DataGrdVw)
         Me.GroupBox6.Location = New System.Drawing.Point(528, 13)
         Me.GroupBox6.Name = "GroupBox6"
         Me.GroupBox6.Size = New System.Drawing.Size(490, 220)
@@ -1779,14 +1779,14 @@ Partial Class Form1
         Me.Label44.Text = "合力作用位置：d"
         Me.Label44.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        '荷重集計DataGridw
+        '荷重集計DataGrdVw
         '
-        Me.荷重集計DataGridw.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.荷重集計DataGridw.Location = New System.Drawing.Point(22, 27)
-        Me.荷重集計DataGridw.Name = "荷重集計DataGridw"
-        Me.荷重集計DataGridw.RowTemplate.Height = 21
-        Me.荷重集計DataGridw.Size = New System.Drawing.Size(447, 99)
-        Me.荷重集計DataGridw.TabIndex = 0
+        Me.荷重集計DataGrdVw.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.荷重集計DataGrdVw.Location = New System.Drawing.Point(22, 27)
+        Me.荷重集計DataGrdVw.Name = "荷重集計DataGrdVw"
+        Me.荷重集計DataGrdVw.RowTemplate.Height = 21
+        Me.荷重集計DataGrdVw.Size = New System.Drawing.Size(447, 99)
+        Me.荷重集計DataGrdVw.TabIndex = 0
         '
         'GroupBox5
         '
@@ -2384,7 +2384,7 @@ Partial Class Form1
         Me.GroupBox9.Controls.Add(Me.軸力作用点eLbl)
         Me.GroupBox9.Controls.Add(Me.Label78)
         Me.GroupBox9.Controls.Add(Me.Label79)
-        Me.GroupBox9.Controls.Add(Me.応力荷重集計DataGridw)
+        Me.GroupBox9.Controls.Add(Me.応力荷重集計DataGrdVw)
         Me.GroupBox9.Controls.Add(Me.せん断力Lbl)
         Me.GroupBox9.Controls.Add(Me.Label87)
         Me.GroupBox9.Controls.Add(Me.Label84)
@@ -2466,14 +2466,14 @@ Partial Class Form1
         Me.Label79.TabIndex = 26
         Me.Label79.Text = "N"
         '
-        '応力荷重集計DataGridw
+        '応力荷重集計DataGrdVw
         '
-        Me.応力荷重集計DataGridw.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.応力荷重集計DataGridw.Location = New System.Drawing.Point(19, 26)
-        Me.応力荷重集計DataGridw.Name = "応力荷重集計DataGridw"
-        Me.応力荷重集計DataGridw.RowTemplate.Height = 21
-        Me.応力荷重集計DataGridw.Size = New System.Drawing.Size(512, 100)
-        Me.応力荷重集計DataGridw.TabIndex = 0
+        Me.応力荷重集計DataGrdVw.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.応力荷重集計DataGrdVw.Location = New System.Drawing.Point(19, 26)
+        Me.応力荷重集計DataGrdVw.Name = "応力荷重集計DataGrdVw"
+        Me.応力荷重集計DataGrdVw.RowTemplate.Height = 21
+        Me.応力荷重集計DataGrdVw.Size = New System.Drawing.Size(512, 100)
+        Me.応力荷重集計DataGrdVw.TabIndex = 0
         '
         'せん断力Lbl
         '
@@ -2852,7 +2852,7 @@ Partial Class Form1
         Me.GroupBox7.PerformLayout()
         Me.GroupBox6.ResumeLayout(False)
         Me.GroupBox6.PerformLayout()
-        CType(Me.荷重集計DataGridw, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.荷重集計DataGrdVw, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox5.ResumeLayout(False)
         Me.GroupBox5.PerformLayout()
         Me.GroupBox4.ResumeLayout(False)
@@ -2864,7 +2864,7 @@ Partial Class Form1
         Me.GroupBox10.PerformLayout()
         Me.GroupBox9.ResumeLayout(False)
         Me.GroupBox9.PerformLayout()
-        CType(Me.応力荷重集計DataGridw, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.応力荷重集計DataGrdVw, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox11.ResumeLayout(False)
         Me.GroupBox11.PerformLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
@@ -2949,7 +2949,7 @@ Partial Class Form1
     Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents 璧高TxtBox As System.Windows.Forms.TextBox
+    Friend WithEvents 壁高TxtBox As System.Windows.Forms.TextBox
     Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
@@ -3032,7 +3032,7 @@ Partial Class Form1
     Friend WithEvents 躯体重量Lbl As System.Windows.Forms.Label
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
-    Friend WithEvents 荷重集計DataGridw As System.Windows.Forms.DataGridView
+    Friend WithEvents 荷重集計DataGrdVw As System.Windows.Forms.DataGridView
     Friend WithEvents Label38 As System.Windows.Forms.Label
     Friend WithEvents 偏心量Lbl As System.Windows.Forms.Label
     Friend WithEvents Label41 As System.Windows.Forms.Label
@@ -3060,7 +3060,7 @@ Partial Class Form1
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
     Friend WithEvents Label79 As System.Windows.Forms.Label
-    Friend WithEvents 応力荷重集計DataGridw As System.Windows.Forms.DataGridView
+    Friend WithEvents 応力荷重集計DataGrdVw As System.Windows.Forms.DataGridView
     Friend WithEvents せん断力Lbl As System.Windows.Forms.Label
     Friend WithEvents Label87 As System.Windows.Forms.Label
     Friend WithEvents Label84 As System.Windows.Forms.Label
@@ -3090,7 +3090,7 @@ Partial Class Form1
     Friend WithEvents 転倒判定Lbl As System.Windows.Forms.Label
     Friend WithEvents 転倒条件Lbl As System.Windows.Forms.Label
     Friend WithEvents 転倒許容式Lbl As System.Windows.Forms.Label
-    Friend WithEvents 転倒許容値LBl As System.Windows.Forms.Label
+    Friend WithEvents 転倒許容値Lbl As System.Windows.Forms.Label
     Friend WithEvents Label46 As System.Windows.Forms.Label
     Friend WithEvents 転倒判定式Lbl As System.Windows.Forms.Label
     Friend WithEvents 偏心判定eLbl As System.Windows.Forms.Label

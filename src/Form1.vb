@@ -21,7 +21,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' σck is shown as a whole number ("0"), unlike the other numeric boxes.
     ''' </summary>
-    Friend WithEvents σckTxtbox As System.Windows.Forms.TextBox
+    Friend WithEvents σckTxtBox As System.Windows.Forms.TextBox
     Friend WithEvents 載荷2TxtBox As System.Windows.Forms.TextBox
     Friend WithEvents 載荷1TxtBox As System.Windows.Forms.TextBox
     Friend WithEvents 平坦TxtBox As System.Windows.Forms.TextBox
@@ -49,7 +49,7 @@ Partial Public Class Form1
         ' The grid builds its columns from the table when DataSource is set, so Columns.Item(0) to
         ' (6) follow the Add order above. Reorder both together. ReadOnly makes the summary
         ' display-only.
-        With 荷重集計DataGridw
+        With 荷重集計DataGrdVw
             .DataSource = 荷重集計Table
             With .Columns.Item(0)
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -113,7 +113,7 @@ Partial Public Class Form1
         応力荷重集計Table.Columns.Add("V*x(kN・m/m)", GetType(Single))
         応力荷重集計Table.Columns.Add("H*y(kN・m/m)", GetType(Single))
 
-        With 応力荷重集計DataGridw
+        With 応力荷重集計DataGrdVw
             .DataSource = 応力荷重集計Table
             With .Columns.Item(0)
                 .HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -205,7 +205,7 @@ Partial Public Class Form1
 
         天幅TxtBox.Text = Format(計算条件.擁壁形状.天幅, "#,##0.000")
         底幅TxtBox.Text = Format(計算条件.擁壁形状.底幅, "#,##0.000")
-        璧高TxtBox.Text = Format(計算条件.擁壁形状.璧高, "#,##0.000")
+        壁高TxtBox.Text = Format(計算条件.擁壁形状.壁高, "#,##0.000")
 
         If 計算条件.擁壁形状.盛高 > 0 Then
             平坦TxtBox.Text = Format(計算条件.擁壁形状.平坦, "#,##0.000")
@@ -234,7 +234,7 @@ Partial Public Class Form1
         載荷2TxtBox.Text = Format(計算条件.上載荷重.qⅡ, "#,##0.000")
         載荷3TxtBox.Text = Format(計算条件.上載荷重.qⅢ, "#,##0.000")
         γｃTxtBox.Text = Format(計算条件.Con.γｃ, "#,##0.000")
-        σckTxtbox.Text = Format(計算条件.Con.σck, "0")
+        σckTxtBox.Text = Format(計算条件.Con.σck, "0")
         指針CmbBox.SelectedIndex = 計算条件.指針
     End Sub
 End Class

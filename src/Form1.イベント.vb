@@ -16,7 +16,7 @@ Partial Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 読み取り専用の表に追加用の行は出さない（Mono では出ると行が欠ける）。また Mono は隠れたタブの DataGridView の
         ' ハンドルを作る時に列を作り直して幅と書式を消すので、先に作っておく。
-        For Each 表 As DataGridView In New DataGridView() {荷重集計DataGridw, 応力荷重集計DataGridw, 土圧解析DataGrdVw}
+        For Each 表 As DataGridView In New DataGridView() {荷重集計DataGrdVw, 応力荷重集計DataGrdVw, 土圧解析DataGrdVw}
             表.AllowUserToAddRows = False
             表.Handle.ToInt32()
         Next
@@ -127,12 +127,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' 底幅 = 璧高・前Ｎ + 天幅 + 璧高・背Ｎ となる背面勾配を 計算条件 の寸法から求めて 背ＮLbl に示す。
+    ''' 底幅 = 壁高・前Ｎ + 天幅 + 壁高・背Ｎ となる背面勾配を 計算条件 の寸法から求めて 背ＮLbl に示す。
     ''' </summary>
     Private Function 背面勾配設定() As Single
         Dim 背Ｎ As Single
         With 計算条件.擁壁形状
-            背Ｎ = (.底幅 - .璧高 * .前Ｎ - .天幅) / .璧高
+            背Ｎ = (.底幅 - .壁高 * .前Ｎ - .天幅) / .壁高
         End With
         背ＮLbl.Text = "1:" & Format(背Ｎ, "0.000")
         Return 背Ｎ
@@ -217,7 +217,7 @@ Partial Public Class Form1
 
 #Region "印刷"
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        PirntDocSet(計算条件, 計算結果, sender, e)
+        PrintDocSet(計算条件, 計算結果, sender, e)
     End Sub
 
     ''' <summary>

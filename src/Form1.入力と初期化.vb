@@ -176,17 +176,17 @@ Partial Public Class Form1
                 計算条件.擁壁形状.天幅 = CSng(天幅TxtBox.Text)
             End If
         End If
-        If 璧高TxtBox.Text = "" Then
+        If 壁高TxtBox.Text = "" Then
             MsgBox("擁壁高が入力されていません。", vbExclamation)
-            璧高TxtBox.Focus()
+            壁高TxtBox.Focus()
             Exit Function
         Else
-            If CSng(璧高TxtBox.Text) < 0 Then
+            If CSng(壁高TxtBox.Text) < 0 Then
                 MsgBox("擁壁高が負の数になっています。", vbExclamation)
-                璧高TxtBox.Focus()
+                壁高TxtBox.Focus()
                 Exit Function
             Else
-                計算条件.擁壁形状.璧高 = CSng(璧高TxtBox.Text)
+                計算条件.擁壁形状.壁高 = CSng(壁高TxtBox.Text)
             End If
         End If
         If 底幅TxtBox.Text = "" Then
@@ -245,7 +245,7 @@ Partial Public Class Form1
         End If
         ' Runs after the wall-height block. A wall height of 0 sets load II to 0 whatever was
         ' typed.
-        If 載荷2TxtBox.Text = "" Or 計算条件.擁壁形状.璧高 <= 0 Then
+        If 載荷2TxtBox.Text = "" Or 計算条件.擁壁形状.壁高 <= 0 Then
             計算条件.上載荷重.qⅡ = 0.0
         ElseIf CSng(載荷2TxtBox.Text) < 0 Then
             MsgBox("載荷重Ⅱが負の数になっています。", vbExclamation)
@@ -255,7 +255,7 @@ Partial Public Class Form1
             計算条件.上載荷重.qⅡ = CSng(載荷2TxtBox.Text)
         End If
         ' Same rule for load III: a wall height of 0 sets it to 0.
-        If 載荷3TxtBox.Text = "" Or 計算条件.擁壁形状.璧高 <= 0 Then
+        If 載荷3TxtBox.Text = "" Or 計算条件.擁壁形状.壁高 <= 0 Then
             計算条件.上載荷重.qⅢ = 0.0
         ElseIf CSng(載荷3TxtBox.Text) < 0 Then
             MsgBox("載荷重Ⅲが負の数になっています。", vbExclamation)
@@ -274,12 +274,12 @@ Partial Public Class Form1
             計算条件.Con.γｃ = Math.Abs(CSng(γｃTxtBox.Text))
         End If
         ' As above, the sign is dropped, so -18 is stored as 18.
-        If σckTxtbox.Text = "" Then
+        If σckTxtBox.Text = "" Then
             MsgBox("コンクリートの設計基準強度が入力されていません。", vbExclamation)
-            σckTxtbox.Focus()
+            σckTxtBox.Focus()
             Exit Function
         Else
-            計算条件.Con.σck = Math.Abs(CSng(σckTxtbox.Text))
+            計算条件.Con.σck = Math.Abs(CSng(σckTxtBox.Text))
         End If
         If 指針CmbBox.SelectedItem = "" Then
             MsgBox("擁壁工指針の適用年度が選択されていません。", vbExclamation)
@@ -294,10 +294,10 @@ Partial Public Class Form1
     ''' <summary>
     ''' Clears the inputs, the results, or both, depending on the two flags. It always returns True.
     ''' </summary>
-    Private Function フォーム初期化(CreaInPut As Boolean, CreaAns As Boolean) As Boolean
+    Private Function フォーム初期化(ClearInput As Boolean, ClearAns As Boolean) As Boolean
         ' Each combo box is set to index 0 before its setting routine runs, so that routine
         ' receives index 0. Setting index 0 needs every list to hold at least one item.
-        If CreaInPut Then
+        If ClearInput Then
             擁壁名TxtBox.Text = Nothing
             土種別CmbBox.SelectedIndex = 0
             土質名TxtBox.Text = Nothing
@@ -311,7 +311,7 @@ Partial Public Class Form1
             地盤種別CmbBox.SelectedIndex = 0
             地域区分CmbBox.SelectedIndex = 0
             天幅TxtBox.Text = Nothing
-            璧高TxtBox.Text = Nothing
+            壁高TxtBox.Text = Nothing
             底幅TxtBox.Text = Nothing
             前ＮNumUpDwn.Value = 0
             背ＮLbl.Text = Nothing
@@ -322,12 +322,12 @@ Partial Public Class Form1
             載荷2TxtBox.Text = Nothing
             載荷3TxtBox.Text = Nothing
             γｃTxtBox.Text = Format(23, "0.0")
-            σckTxtbox.Text = 18
+            σckTxtBox.Text = 18
             指針CmbBox.SelectedIndex = 0
         End If
         ' The three result tables must already exist, or Clear throws. Clear removes rows only, so
         ' the columns stay for the next run.
-        If CreaAns Then
+        If ClearAns Then
             躯体重量Lbl.Text = Nothing
             慣性力Lbl.Text = Nothing
             躯体重心XcLbl.Text = Nothing
@@ -339,12 +339,12 @@ Partial Public Class Form1
             PavLbl.Text = Nothing
             PahLbl.Text = Nothing
             荷重集計Table.Clear()
-            荷重集計DataGridw.DataSource = 荷重集計Table
+            荷重集計DataGrdVw.DataSource = 荷重集計Table
             合力作用位置Lbl.Text = Nothing
             偏心量Lbl.Text = Nothing
             偏心判定eLbl.Text = Nothing
             転倒判定式Lbl.Text = Nothing
-            転倒許容値LBl.Text = Nothing
+            転倒許容値Lbl.Text = Nothing
             転倒判定Lbl.Text = Nothing
             滑動安全率Lbl.Text = Nothing
             滑動判定式Lbl.Text = Nothing
@@ -358,7 +358,7 @@ Partial Public Class Form1
             反力許容値q2Lbl.Text = Nothing
             反力判定Lbl.Text = Nothing
             応力荷重集計Table.Clear()
-            応力荷重集計DataGridw.DataSource = 応力荷重集計Table
+            応力荷重集計DataGrdVw.DataSource = 応力荷重集計Table
             軸方向力Lbl.Text = Nothing
             軸力作用点eLbl.Text = Nothing
             曲げモーメントLbl.Text = Nothing

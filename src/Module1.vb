@@ -43,7 +43,7 @@ Public Module Module1
                 計算条件.地震荷重.κh = BinReader.ReadSingle
                 計算条件.擁壁形状.天幅 = BinReader.ReadSingle
                 計算条件.擁壁形状.底幅 = BinReader.ReadSingle
-                計算条件.擁壁形状.璧高 = BinReader.ReadSingle
+                計算条件.擁壁形状.壁高 = BinReader.ReadSingle
                 計算条件.擁壁形状.前Ｎ = BinReader.ReadSingle
                 計算条件.擁壁形状.背Ｎ = BinReader.ReadSingle
                 計算条件.擁壁形状.平坦 = BinReader.ReadSingle
@@ -70,7 +70,7 @@ Public Module Module1
                 計算条件.支持地盤.Ｃb = BinReader.ReadSingle
                 計算条件.擁壁形状.天幅 = BinReader.ReadSingle
                 計算条件.擁壁形状.底幅 = BinReader.ReadSingle
-                計算条件.擁壁形状.璧高 = BinReader.ReadSingle
+                計算条件.擁壁形状.壁高 = BinReader.ReadSingle
                 計算条件.擁壁形状.前Ｎ = BinReader.ReadSingle
                 計算条件.擁壁形状.背Ｎ = BinReader.ReadSingle
                 計算条件.擁壁形状.盛高 = BinReader.ReadSingle
@@ -96,7 +96,7 @@ Public Module Module1
                 Else
                     計算条件.擁壁名称 = Nothing
                     計算条件.Con.σck = 18
-                    GoTo Label1
+                    GoTo 旧形式読込終了
                 End If
 
                 ' The seismic block and σck are stored together: either all five values follow or
@@ -119,7 +119,7 @@ Public Module Module1
                     計算条件.Con.σck = 18
                 End If
 
-Label1:
+旧形式読込終了:
             End If
 
             NewFileStream.Close()
@@ -181,7 +181,7 @@ Label1:
             BinWriter.Write(計算条件.地震荷重.κh)
             BinWriter.Write(計算条件.擁壁形状.天幅)
             BinWriter.Write(計算条件.擁壁形状.底幅)
-            BinWriter.Write(計算条件.擁壁形状.璧高)
+            BinWriter.Write(計算条件.擁壁形状.壁高)
             BinWriter.Write(計算条件.擁壁形状.前Ｎ)
             BinWriter.Write(計算条件.擁壁形状.背Ｎ)
             BinWriter.Write(計算条件.擁壁形状.平坦)

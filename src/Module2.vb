@@ -7,17 +7,17 @@ Module Module2
     ''' <summary>
     ''' This must run first, because the ReDim clears the load table that 土圧解析表示 and 荷重集計表示 fill and
     ''' read. Wc is the trapezoid area × γc. Hc = Wc·κh is 0 in the static case. Example: 天幅 0.5, 底幅
-    ''' 1.5, 璧高 3 and γc 23 give Wc = 69 and Yc = 1.25.
+    ''' 1.5, 壁高 3 and γc 23 give Wc = 69 and Yc = 1.25.
     ''' </summary>
     Public Function 自重計算(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果) As Boolean
         ' There are three slots, but only 0 (self weight) and 1 (earth pressure) are filled and
         ' summed.
         ReDim 計算結果.荷重集計.h(2)
 
-        計算結果.自重.Wc = ((計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / 2) * 計算条件.擁壁形状.璧高 * 計算条件.Con.γｃ
+        計算結果.自重.Wc = ((計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / 2) * 計算条件.擁壁形状.壁高 * 計算条件.Con.γｃ
         計算結果.自重.Hc = 計算結果.自重.Wc * 計算条件.地震荷重.κh
-        計算結果.自重.Xc = 計算条件.擁壁形状.底幅 / 2 + ((計算条件.擁壁形状.璧高 / 6) * ((2 * 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / (計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅)) * (計算条件.擁壁形状.前Ｎ - 計算条件.擁壁形状.背Ｎ))
-        計算結果.自重.Yc = (計算条件.擁壁形状.璧高 / 3) * (2 * 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / (計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅)
+        計算結果.自重.Xc = 計算条件.擁壁形状.底幅 / 2 + ((計算条件.擁壁形状.壁高 / 6) * ((2 * 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / (計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅)) * (計算条件.擁壁形状.前Ｎ - 計算条件.擁壁形状.背Ｎ))
+        計算結果.自重.Yc = (計算条件.擁壁形状.壁高 / 3) * (2 * 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅) / (計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.底幅)
 
         Form1.躯体重量Lbl.Text = Format(計算結果.自重.Wc, "#,##0.000")
         Form1.慣性力Lbl.Text = Format(計算結果.自重.Hc, "#,##0.000")
@@ -117,7 +117,7 @@ Module Module2
         '
         計算結果.主働土圧.Pav = 計算結果.主働土圧.楔土圧(計算結果.主働土圧.MaxIdx).P * Math.Sin(θ + δ)
         計算結果.主働土圧.Pah = 計算結果.主働土圧.楔土圧(計算結果.主働土圧.MaxIdx).P * Math.Cos(θ + δ)
-        計算結果.主働土圧.Ya = 計算条件.擁壁形状.璧高 / 3
+        計算結果.主働土圧.Ya = 計算条件.擁壁形状.壁高 / 3
         計算結果.主働土圧.Xa = 計算条件.擁壁形状.底幅 - 計算結果.主働土圧.Ya * 計算条件.擁壁形状.背Ｎ
         ' The governing P is split by θ + δ into Pav and Pah, acting at H/3 on the back face. Xa =
         ' B − Ya·背N places that point from the same origin as Xc, with the heel at x = B.
@@ -150,19 +150,19 @@ Module Module2
         ' the slope top. When β is 0 neither is set, and both stay 0.
         If β > 0 Then
             '95/12/29データ不足UP
-            b1 = 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ - 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ
+            b1 = 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ - 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ
             ' A shoulder not beyond the origin horizontally (b1 ≤ 0) gives no positive run, so ωd
             ' is taken as 90° instead of dividing by b1.
             If b1 <= 0 Then
                 ωd = Math.Atan(1) * 2
             Else
-                ωd = CSng(Math.Atan((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / b1))
+                ωd = CSng(Math.Atan((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / b1))
             End If
             ' The same holds for ωe and the foot of the slope, which lies 平坦 beyond the back-face
             ' top.
-            b1 = 計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ
+            b1 = 計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ
             If b1 > 0 Then
-                ωe = CSng(Math.Atan((計算条件.擁壁形状.璧高 - Z) / b1))
+                ωe = CSng(Math.Atan((計算条件.擁壁形状.壁高 - Z) / b1))
             Else
                 ωe = Math.Atan(1) * 2
             End If
@@ -175,18 +175,18 @@ Module Module2
         ' The origin is the foot of the back face, with x positive into the backfill and y up. The
         ' back-face top sits at x = −H·背N because of the back batter.
         idx += 1
-        楔面積.座標(idx).Xi = 楔面積.座標(idx).Xi - 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ
-        楔面積.座標(idx).Yi = 計算条件.擁壁形状.璧高
+        楔面積.座標(idx).Xi = 楔面積.座標(idx).Xi - 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ
+        楔面積.座標(idx).Yi = 計算条件.擁壁形状.壁高
 
         idx += 1
         ' With no fill, λ(0) is the surface width from the back-face top to the slip exit. The
         ' term H·tanα equals H·背N when α is θ.
         If 計算条件.擁壁形状.盛高 <= 0 Then                                  '盛土荷重なし
             If Z <= 0 Then
-                楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高) / Math.Tan(ω))
+                楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高) / Math.Tan(ω))
                 楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
             Else                                                  '宅地造成法第３条の場合
-                楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Tan(ω))
+                楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Tan(ω))
                 楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                 ' A vertical crack of depth Z cuts the wedge at the slip exit, and L covers only
@@ -196,33 +196,33 @@ Module Module2
                 楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi - Z
             End If
 
-            載荷幅.λ(0) = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Tan(ω) + 計算条件.擁壁形状.璧高 * Math.Tan(α))           '背面最下点より後端までの距離
-            L = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Sin(ω))                                                  '傾斜面積に対する長さ
+            載荷幅.λ(0) = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Tan(ω) + 計算条件.擁壁形状.壁高 * Math.Tan(α))           '背面最下点より後端までの距離
+            L = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Sin(ω))                                                  '傾斜面積に対する長さ
             '95/12/29データ不足UP
         ElseIf 計算条件.擁壁形状.平坦 = 0 And 計算条件.擁壁形状.盛高 > 0 Then
             ' dx moves the slope line onto the origin's x. The slope starting at the back-face top
             ' is y = H + dx + x·tanβ.
-            dx = 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ * Math.Tan(β)
+            dx = 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ * Math.Tan(β)
             If Z <= 0 Then
                 If ω < ωd Then
                     楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ
                     楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi + 計算条件.擁壁形状.盛高
 
                     idx += 1
-                    楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω))
+                    楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω))
                     楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                     載荷幅.λ(1) = CSng(計算条件.擁壁形状.盛高 / Math.Tan(β))                            '盛土荷重幅
-                    載荷幅.λ(2) = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω) - (計算条件.擁壁形状.盛高 / Math.Tan(β) - 計算条件.擁壁形状.璧高 * Math.Tan(α)))   '後端荷重幅
-                    L = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Sin(ω))                  '傾斜面積に対する長さ
+                    載荷幅.λ(2) = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω) - (計算条件.擁壁形状.盛高 / Math.Tan(β) - 計算条件.擁壁形状.壁高 * Math.Tan(α)))   '後端荷重幅
+                    L = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Sin(ω))                  '傾斜面積に対する長さ
                 Else
                     ' The exit point on the slope solves x·tanω = H + dx + x·tanβ. λ(1) adds
                     ' H·tanα, the back batter offset, so it is measured from the back-face top.
-                    bx = CSng(-(計算条件.擁壁形状.璧高 + dx) / (Math.Tan(β) - Math.Tan(ω)))
+                    bx = CSng(-(計算条件.擁壁形状.壁高 + dx) / (Math.Tan(β) - Math.Tan(ω)))
                     by = CSng(bx * Math.Tan(ω))
                     楔面積.座標(idx).Xi = bx                                            'Ｂ点
                     楔面積.座標(idx).Yi = by
-                    載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.璧高 + dx) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.璧高 * Math.Tan(α))
+                    載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.壁高 + dx) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.壁高 * Math.Tan(α))
                     L = CSng(by / Math.Sin(ω))                  '傾斜面積に対する長さ
                 End If
             Else                                                  '宅地造成法第３条の場合
@@ -231,7 +231,7 @@ Module Module2
                     楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi + 計算条件.擁壁形状.盛高
 
                     idx += 1
-                    楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω))
+                    楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω))
                     楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                     idx += 1
@@ -239,13 +239,13 @@ Module Module2
                     楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi - Z
 
                     載荷幅.λ(1) = CSng(計算条件.擁壁形状.盛高 / Math.Tan(β))
-                    載荷幅.λ(2) = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω) - (計算条件.擁壁形状.盛高 / Math.Tan(β) - 計算条件.擁壁形状.璧高 * Math.Tan(α)))
-                    L = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Sin(ω))
+                    載荷幅.λ(2) = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω) - (計算条件.擁壁形状.盛高 / Math.Tan(β) - 計算条件.擁壁形状.壁高 * Math.Tan(α)))
+                    L = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Sin(ω))
                 Else
                     ' With a crack, the slip line is raised by Z before it meets the slope. The
                     ' surface vertex is (bx, by + Z), and the next vertex drops Z down the crack
                     ' to (bx, by).
-                    bx = CSng(-(計算条件.擁壁形状.璧高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)))
+                    bx = CSng(-(計算条件.擁壁形状.壁高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)))
                     by = CSng(bx * Math.Tan(ω))
 
                     楔面積.座標(idx).Xi = bx
@@ -254,35 +254,35 @@ Module Module2
                     idx += 1
                     楔面積.座標(idx).Xi = bx
                     楔面積.座標(idx).Yi = by
-                    載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.璧高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.璧高 * Math.Tan(α))
+                    載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.壁高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.壁高 * Math.Tan(α))
                     L = CSng(by / Math.Sin(ω))
                 End If
             End If
         ElseIf 計算条件.擁壁形状.平坦 > 0 And 計算条件.擁壁形状.盛高 > 0 Then   '95/12/29データ不足UP
             ' With a flat part the slope starts 平坦 further out. The shift becomes (H·背N − 平坦)·tanβ
             ' and can be negative.
-            dx = ((計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ) - 計算条件.擁壁形状.平坦) * Math.Tan(β)
+            dx = ((計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ) - 計算条件.擁壁形状.平坦) * Math.Tan(β)
             If Z <= 0 Then
                 ' ω exactly equal to ωe or ωd takes the middle case. Is > ωe is tested first, and
                 ' To includes both ends.
                 Select Case ω
                     Case Is > ωe
-                        楔面積.座標(idx).Xi = CSng(計算条件.擁壁形状.璧高 / Math.Tan(ω))
+                        楔面積.座標(idx).Xi = CSng(計算条件.擁壁形状.壁高 / Math.Tan(ω))
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
-                        載荷幅.λ(0) = CSng(計算条件.擁壁形状.璧高 / Math.Tan(ω) + 計算条件.擁壁形状.璧高 * Math.Tan(α))
-                        L = CSng(計算条件.擁壁形状.璧高 / Math.Sin(ω))                                                  '傾斜面積に対する長さ
+                        載荷幅.λ(0) = CSng(計算条件.擁壁形状.壁高 / Math.Tan(ω) + 計算条件.擁壁形状.壁高 * Math.Tan(α))
+                        L = CSng(計算条件.擁壁形状.壁高 / Math.Sin(ω))                                                  '傾斜面積に対する長さ
                     Case ωd To ωe
                         楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi + 計算条件.擁壁形状.平坦
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                         idx += 1
-                        bx = CSng(-(計算条件.擁壁形状.璧高 + dx) / (Math.Tan(β) - Math.Tan(ω)))
+                        bx = CSng(-(計算条件.擁壁形状.壁高 + dx) / (Math.Tan(β) - Math.Tan(ω)))
                         by = CSng(bx * Math.Tan(ω))
                         楔面積.座標(idx).Xi = bx
                         楔面積.座標(idx).Yi = by
 
                         載荷幅.λ(0) = 計算条件.擁壁形状.平坦
-                        載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.璧高 + dx) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.璧高 * Math.Tan(α) - 計算条件.擁壁形状.平坦)
+                        載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.壁高 + dx) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.壁高 * Math.Tan(α) - 計算条件.擁壁形状.平坦)
                         L = CSng(by / Math.Sin(ω))                  '傾斜面積に対する長さ
                     Case Is < ωd
                         楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi + 計算条件.擁壁形状.平坦
@@ -293,33 +293,33 @@ Module Module2
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi + 計算条件.擁壁形状.盛高
 
                         idx += 1
-                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω))
+                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω))
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                         載荷幅.λ(0) = 計算条件.擁壁形状.平坦
                         載荷幅.λ(1) = CSng(計算条件.擁壁形状.盛高 / Math.Tan(β))                                            '盛土荷重幅
-                        載荷幅.λ(2) = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω) - 計算条件.擁壁形状.盛高 / Math.Tan(β) - (計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.璧高 * Math.Tan(α)))   '後端荷重幅
-                        L = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) / Math.Sin(ω))                  '傾斜面積に対する長さ
+                        載荷幅.λ(2) = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Tan(ω) - 計算条件.擁壁形状.盛高 / Math.Tan(β) - (計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.壁高 * Math.Tan(α)))   '後端荷重幅
+                        L = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) / Math.Sin(ω))                  '傾斜面積に対する長さ
                 End Select
             Else                                                  '宅地造成法第３条の場合
                 Select Case ω
                     Case Is > ωe                                '平坦幅無視
-                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Tan(ω))
+                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Tan(ω))
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                         idx += 1
                         楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi - Z
 
-                        載荷幅.λ(0) = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Tan(ω) + 計算条件.擁壁形状.璧高 * Math.Tan(α))
-                        L = CSng((計算条件.擁壁形状.璧高 - Z) / Math.Sin(ω))
+                        載荷幅.λ(0) = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Tan(ω) + 計算条件.擁壁形状.壁高 * Math.Tan(α))
+                        L = CSng((計算条件.擁壁形状.壁高 - Z) / Math.Sin(ω))
 
                     Case ωd To ωe
                         楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi + 計算条件.擁壁形状.平坦
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                         idx += 1
-                        bx = CSng(-(計算条件.擁壁形状.璧高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)))
+                        bx = CSng(-(計算条件.擁壁形状.壁高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)))
                         by = CSng(bx * Math.Tan(ω))
 
                         楔面積.座標(idx).Xi = bx
@@ -330,7 +330,7 @@ Module Module2
                         楔面積.座標(idx).Yi = by
 
                         載荷幅.λ(0) = 計算条件.擁壁形状.平坦
-                        載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.璧高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.璧高 * Math.Tan(α) - 計算条件.擁壁形状.平坦)
+                        載荷幅.λ(1) = CSng(-(計算条件.擁壁形状.壁高 + dx - Z) / (Math.Tan(β) - Math.Tan(ω)) + 計算条件.擁壁形状.壁高 * Math.Tan(α) - 計算条件.擁壁形状.平坦)
                         L = CSng(by / Math.Sin(ω))                  '傾斜面積に対する長さ
                     Case Is < ωd
                         楔面積.座標(idx).Xi = 楔面積.座標(idx - 1).Xi + 計算条件.擁壁形状.平坦
@@ -341,7 +341,7 @@ Module Module2
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi + 計算条件.擁壁形状.盛高
 
                         idx += 1
-                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω))
+                        楔面積.座標(idx).Xi = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω))
                         楔面積.座標(idx).Yi = 楔面積.座標(idx - 1).Yi
 
                         idx += 1
@@ -350,8 +350,8 @@ Module Module2
 
                         載荷幅.λ(0) = 計算条件.擁壁形状.平坦
                         載荷幅.λ(1) = CSng(計算条件.擁壁形状.盛高 / Math.Tan(β))
-                        載荷幅.λ(2) = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω) - 計算条件.擁壁形状.盛高 / Math.Tan(β) - (計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.璧高 * Math.Tan(α)))
-                        L = CSng((計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高 - Z) / Math.Sin(ω))
+                        載荷幅.λ(2) = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Tan(ω) - 計算条件.擁壁形状.盛高 / Math.Tan(β) - (計算条件.擁壁形状.平坦 - 計算条件.擁壁形状.壁高 * Math.Tan(α)))
+                        L = CSng((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / Math.Sin(ω))
                 End Select
             End If
         End If
@@ -492,7 +492,7 @@ Module Module2
         ' d = (ΣVx − ΣHy)/ΣV is the resultant's distance from the x origin. e = B/2 − d, rounded
         ' to 3 places, is positive when d < B/2. ΣV = 80, ΣVx = 60, ΣHy = 20 and B = 1.5 give d =
         ' 0.5 and e = 0.25.
-        Form1.荷重集計DataGridw.DataSource = Form1.荷重集計Table
+        Form1.荷重集計DataGrdVw.DataSource = Form1.荷重集計Table
         計算結果.荷重集計.d = (計算結果.荷重集計.ΣVx - 計算結果.荷重集計.ΣHy) / 計算結果.荷重集計.ΣV
         Form1.合力作用位置Lbl.Text = Format(計算結果.荷重集計.d, "#,##0.000")
         計算結果.荷重集計.e = CSng(Math.Round(((計算条件.擁壁形状.底幅 / 2) - 計算結果.荷重集計.d), 3))
@@ -510,8 +510,8 @@ Module Module2
                 Form1.偏心判定eLbl.Text = Format(計算結果.安定結果.e, "#,##0.000")
                 Form1.転倒判定式Lbl.ForeColor = Color.Blue
                 Form1.転倒判定式Lbl.Text = "≦"
-                Form1.転倒許容値LBl.ForeColor = Color.Blue
-                Form1.転倒許容値LBl.Text = Format((計算条件.擁壁形状.底幅 / 6), "#,##0.000")
+                Form1.転倒許容値Lbl.ForeColor = Color.Blue
+                Form1.転倒許容値Lbl.Text = Format((計算条件.擁壁形状.底幅 / 6), "#,##0.000")
                 Form1.転倒判定Lbl.ForeColor = Color.Blue
                 Form1.転倒判定Lbl.Text = "ＯＫ"
             Else
@@ -519,8 +519,8 @@ Module Module2
                 Form1.偏心判定eLbl.Text = Format(計算結果.安定結果.e, "#,##0.000")
                 Form1.転倒判定式Lbl.ForeColor = Color.Red
                 Form1.転倒判定式Lbl.Text = "＞"
-                Form1.転倒許容値LBl.ForeColor = Color.Red
-                Form1.転倒許容値LBl.Text = Format((計算条件.擁壁形状.底幅 / 6), "#,##0.000")
+                Form1.転倒許容値Lbl.ForeColor = Color.Red
+                Form1.転倒許容値Lbl.Text = Format((計算条件.擁壁形状.底幅 / 6), "#,##0.000")
                 Form1.転倒判定Lbl.ForeColor = Color.Red
                 Form1.転倒判定Lbl.Text = "ＮＧ"
             End If
@@ -532,8 +532,8 @@ Module Module2
                 Form1.偏心判定eLbl.Text = Format(計算結果.安定結果.e, "#,##0.000")
                 Form1.転倒判定式Lbl.ForeColor = Color.Blue
                 Form1.転倒判定式Lbl.Text = "≦"
-                Form1.転倒許容値LBl.ForeColor = Color.Blue
-                Form1.転倒許容値LBl.Text = Format((計算条件.擁壁形状.底幅 / 3), "#,##0.000")
+                Form1.転倒許容値Lbl.ForeColor = Color.Blue
+                Form1.転倒許容値Lbl.Text = Format((計算条件.擁壁形状.底幅 / 3), "#,##0.000")
                 Form1.転倒判定Lbl.ForeColor = Color.Blue
                 Form1.転倒判定Lbl.Text = "ＯＫ"
 
@@ -542,8 +542,8 @@ Module Module2
                 Form1.偏心判定eLbl.Text = Format(計算結果.安定結果.e, "#,##0.000")
                 Form1.転倒判定式Lbl.ForeColor = Color.Red
                 Form1.転倒判定式Lbl.Text = "＞"
-                Form1.転倒許容値LBl.ForeColor = Color.Red
-                Form1.転倒許容値LBl.Text = Format((計算条件.擁壁形状.底幅 / 3), "#,##0.000")
+                Form1.転倒許容値Lbl.ForeColor = Color.Red
+                Form1.転倒許容値Lbl.Text = Format((計算条件.擁壁形状.底幅 / 3), "#,##0.000")
                 Form1.転倒判定Lbl.ForeColor = Color.Red
                 Form1.転倒判定Lbl.Text = "ＮＧ"
             End If
@@ -790,7 +790,7 @@ Module Module2
         Form1.応力荷重集計Table.Rows.Add(Form1.応力荷重集計Row)
         ' e = (ΣHy − ΣVx)/ΣV is taken about the centre and ×1000 like the mm widths below. N and S
         ' are also scaled by 1000, and M = N·e. CInt rounds all three to integers.
-        Form1.応力荷重集計DataGridw.DataSource = Form1.応力荷重集計Table
+        Form1.応力荷重集計DataGrdVw.DataSource = Form1.応力荷重集計Table
 
         φa1 = Math.Atan(計算条件.擁壁形状.前Ｎ / 1)             '前面角度の算定（ラジアン）
         φb1 = Math.Atan(計算条件.擁壁形状.背Ｎ / 1)             '背面角度の算定（ラジアン）

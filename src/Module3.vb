@@ -84,26 +84,26 @@ Module Module3
             '縮尺調整
             '------------------------------------
             '天端幅Ｗ＝h1×h2＋b1＋Bs＋Hs×h3
-            Rect = 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ '天端幅と底幅で大きい方を縮尺とする
+            Rect = 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ '天端幅と底幅で大きい方を縮尺とする
             ' The scale is fitted to the wider of the overall top width and the base width.
-            ' Example: 璧高 3, 前Ｎ 0.3, 天幅 0.5, 平坦 1, 盛高 2, 盛Ｎ 1.5 gives 0.9 + 0.5 + 1 + 3 = 5.4,
+            ' Example: 壁高 3, 前Ｎ 0.3, 天幅 0.5, 平坦 1, 盛高 2, 盛Ｎ 1.5 gives 0.9 + 0.5 + 1 + 3 = 5.4,
             ' which is used when 底幅 is smaller.
             If Rect < 計算条件.擁壁形状.底幅 Then Rect = 計算条件.擁壁形状.底幅
 
             '高さ＝Hsupe＋Ｈt
-            RectH = 計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.璧高 '幅と高さを比較
+            RectH = 計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.壁高 '幅と高さを比較
 
             '縮尺①
             If Rect < RectH Then
                 Scale = (Form1.図形描画PictBox.Height - MarginY - RectY) / RectH
             Else
                 Scale = (Form1.図形描画PictBox.Width - MarginX - RectX) / Rect
-                If (Form1.図形描画PictBox.Height - MarginY - RectY) <= (計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.璧高) * Scale Then
+                If (Form1.図形描画PictBox.Height - MarginY - RectY) <= (計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.壁高) * Scale Then
                     ' This shrinks the width-based scale so the full height fits. It works out to
-                    ' usable height / (盛高 + 璧高). Example: a 600 x 400 box with Rect 5.4 and height
+                    ' usable height / (盛高 + 壁高). Example: a 600 x 400 box with Rect 5.4 and height
                     ' 5 first gives 400 / 5.4 = 74.07, but 5 x 74.07 exceeds 200, so Scale becomes
                     ' 200 / 5 = 40.
-                    Scale = Scale * (Form1.図形描画PictBox.Height - MarginY - RectY) / ((計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.璧高) * Scale)
+                    Scale = Scale * (Form1.図形描画PictBox.Height - MarginY - RectY) / ((計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.壁高) * Scale)
                 End If
             End If
 
@@ -124,8 +124,8 @@ Module Module3
             A.Y = Height - MarginY
             ' A slope of 1:N runs N horizontally per 1 vertically. A 3 m wall at 前Ｎ 0.3 leans 0.9
             ' m.
-            B.X = A.X + 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ * Scale
-            B.Y = A.Y - 計算条件.擁壁形状.璧高 * Scale
+            B.X = A.X + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ * Scale
+            B.Y = A.Y - 計算条件.擁壁形状.壁高 * Scale
             MyGraphics.DrawLine(KeyPen, A, B)
             ' Point is a value type, so A takes a copy. B.Y keeps the crest height, which makes
             ' the next line horizontal.
@@ -137,7 +137,7 @@ Module Module3
             A = B
 
             '③
-            B.X = A.X + 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.背Ｎ * Scale
+            B.X = A.X + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.背Ｎ * Scale
             B.Y = Height - MarginY
             MyGraphics.DrawLine(KeyPen, A, B)
 
@@ -145,7 +145,7 @@ Module Module3
             A.X = RectX
             A.Y = Height - MarginY
             ' The base closes at the foot of the back slope. The base dimension below uses 底幅
-            ' directly, so the two only meet when 底幅 = 璧高×前Ｎ + 天幅 + 璧高×背Ｎ.
+            ' directly, so the two only meet when 底幅 = 壁高×前Ｎ + 天幅 + 壁高×背Ｎ.
             MyGraphics.DrawLine(KeyPen, A, B)
 
             '-----------------------------
@@ -153,8 +153,8 @@ Module Module3
             '======================================
             If (計算条件.擁壁形状.盛高 > 0) And (計算条件.擁壁形状.盛Ｎ > 0) Then
                 '①
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X + 計算条件.擁壁形状.平坦 * Scale
                 B.Y = A.Y
                 MyGraphics.DrawLine(KeyPen, A, B)
@@ -174,8 +174,8 @@ Module Module3
                 図形右端座標 = B.X
 
             Else
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X + (Width - MarginX - A.X) / 2
                 B.Y = A.Y
                 MyGraphics.DrawLine(KeyPen, A, B)
@@ -219,8 +219,8 @@ Module Module3
             '天端幅ｗ
             ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
             ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
-            A.X = RectX + 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ * Scale
-            A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale - sv
+            A.X = RectX + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ * Scale
+            A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv
             B.X = A.X
             B.Y = A.Y - h
             MyGraphics.DrawLine(ErrorPen, A, B)
@@ -231,13 +231,13 @@ Module Module3
 
             ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
             ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-            A.X = RectX + 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ * Scale
+            A.X = RectX + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ * Scale
             A.Y = B.Y
             MyGraphics.DrawLine(ErrorPen, A, B)
 
             C.X = A.X + 計算条件.擁壁形状.天幅 * Scale / 2
             C.Y = A.Y
-            ' StrFmt is shared. This Far setting is still in effect for the rotated 璧高 label and
+            ' StrFmt is shared. This Far setting is still in effect for the rotated 壁高 label and
             ' the following slope labels.
             StrFmt.LineAlignment = StringAlignment.Far '文字を上に詰める
             MyGraphics.DrawString(Format(計算条件.擁壁形状.天幅, "#,##0.000"), MyFont, Brushes.Black, C, StrFmt)
@@ -254,7 +254,7 @@ Module Module3
             B.Y = A.Y
             MyGraphics.DrawLine(ErrorPen, A, B)
 
-            A.Y = A.Y - 計算条件.擁壁形状.璧高 * Scale
+            A.Y = A.Y - 計算条件.擁壁形状.壁高 * Scale
             B.Y = A.Y
             MyGraphics.DrawLine(ErrorPen, A, B)
 
@@ -263,7 +263,7 @@ Module Module3
             A.X = RectX - sv - h
             B.X = A.X
             A.Y = Height - MarginY
-            B.Y = A.Y - 計算条件.擁壁形状.璧高 * Scale
+            B.Y = A.Y - 計算条件.擁壁形状.壁高 * Scale
             MyGraphics.DrawLine(ErrorPen, A, B)
 
             '回転で文字列を描く
@@ -277,9 +277,9 @@ Module Module3
             ' After translating to the toe and rotating 270 degrees, local X runs up the wall.
             ' Half the wall height centres the label, and -sv - h puts it on the dimension line
             ' left of the wall.
-            C.X = 計算条件.擁壁形状.璧高 * Scale / 2  '開始座標
+            C.X = 計算条件.擁壁形状.壁高 * Scale / 2  '開始座標
             C.Y = -sv - h
-            MyGraphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), MyFont, Brushes.Black, C, StrFmt)
+            MyGraphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), MyFont, Brushes.Black, C, StrFmt)
             ' 描画方向の回転を元に戻す
             MyGraphics.ResetTransform()
 
@@ -303,16 +303,16 @@ Module Module3
             ' For 前Ｎ 0.3 the angle is 360 - 73.3 = 286.7 degrees, which follows the front face.
             ' When 前Ｎ is 0 the angle is 270, so the label is vertical.
             MyGraphics.RotateTransform(RotateAngle)
-            ' This is half the slope length, 璧高 × √(1 + N²). A 3 m wall at 0.3 gives 3.13 m, so
+            ' This is half the slope length, 壁高 × √(1 + N²). A 3 m wall at 0.3 gives 3.13 m, so
             ' the label sits at 1.57 m.
-            C.X = 計算条件.擁壁形状.璧高 * Math.Sqrt(1 + Math.Pow(計算条件.擁壁形状.前Ｎ, 2)) * Scale / 2
+            C.X = 計算条件.擁壁形状.壁高 * Math.Sqrt(1 + Math.Pow(計算条件.擁壁形状.前Ｎ, 2)) * Scale / 2
             C.Y = 0
             MyGraphics.DrawString("1:" + Format(計算条件.擁壁形状.前Ｎ, "0.000"), MyFont, Brushes.Black, C, StrFmt)
             MyGraphics.ResetTransform()
 
             '勾配線2：θ-90
-            A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
-            A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+            A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+            A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
             MyGraphics.TranslateTransform(A.X, A.Y)
 
             ' 計算条件.擁壁形状.背Ｎがπ/2のとき回転角度を求める
@@ -326,7 +326,7 @@ Module Module3
             End If
 
             MyGraphics.RotateTransform(RotateAngle)
-            C.X = 計算条件.擁壁形状.璧高 * Math.Sqrt(1 + Math.Pow(計算条件.擁壁形状.背Ｎ, 2)) * Scale / 2
+            C.X = 計算条件.擁壁形状.壁高 * Math.Sqrt(1 + Math.Pow(計算条件.擁壁形状.背Ｎ, 2)) * Scale / 2
             C.Y = 0
             MyGraphics.DrawString("1:" + Format(計算条件.擁壁形状.背Ｎ, "0.000"), MyFont, Brushes.Black, C, StrFmt)
             MyGraphics.ResetTransform()
@@ -347,8 +347,8 @@ Module Module3
                 '----------------------------------
                 If 計算条件.擁壁形状.平坦 > 0 Then '平坦長さがある場合
                     '寸法線①
-                    A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
-                    A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale - sv
+                    A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
+                    A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv
                     B.X = A.X
                     B.Y = A.Y - h
                     MyGraphics.DrawLine(ErrorPen, A, B)
@@ -356,7 +356,7 @@ Module Module3
                     '寸法線②
                     ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
                     ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-                    A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                    A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                     A.Y = B.Y
                     MyGraphics.DrawLine(ErrorPen, A, B)
                     ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
@@ -379,7 +379,7 @@ Module Module3
                 '盛土高さを書く
                 '------------------------------------
                 A.X = RectX - sv
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X - h
                 B.Y = A.Y
                 MyGraphics.DrawLine(ErrorPen, A, B)
@@ -392,12 +392,12 @@ Module Module3
                 ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
                 A.X = RectX - sv - h
                 B.X = A.X
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 MyGraphics.DrawLine(ErrorPen, A, B)
 
                 '回転で文字列を書く
                 A.X = RectX
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
 
                 ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
                 ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
@@ -414,8 +414,8 @@ Module Module3
 
                 '---------------------------
                 '勾配線θー３' 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 MyGraphics.TranslateTransform(A.X, A.Y)
 
                 ' The negative angle follows the embankment slope rising to the right. 盛Ｎ 1.5
@@ -444,8 +444,8 @@ Module Module3
             '盛土高さ０で上載荷重ｑのみのとき----------------------------------------
             If 計算条件.擁壁形状.盛高 <= 0 And 計算条件.上載荷重.qⅠ > 0 Then
                 '寸法線①
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
-                A.Y = Height - MarginY - (計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.Y = Height - MarginY - (計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 MyGraphics.DrawLine(ErrorPen, A, B)
@@ -465,7 +465,7 @@ Module Module3
                     MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
                 Loop
 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                 C.X = A.X + (B.X - A.X) / 2
                 C.Y = A.Y
                 DataRange = "q=" + Format(計算条件.上載荷重.qⅠ, "0.000") + "kN/m2"
@@ -476,8 +476,8 @@ Module Module3
             '盛土あって上載荷重ｑのみのとき----------------------------------------
             If 計算条件.擁壁形状.盛高 > 0 And 計算条件.擁壁形状.平坦 > 0 And 計算条件.上載荷重.qⅠ > 0 Then
                 '寸法線①
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 MyGraphics.DrawLine(ErrorPen, A, B)
@@ -488,7 +488,7 @@ Module Module3
                 MyGraphics.DrawLine(ErrorPen, A, B)
 
                 ' 喰い違い矢印を書く-------------------------------------------
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                 ' The start cap from the load section is still set, so each arrow points at the
                 ' ground.
                 Do While (A.X <= (B.X - sv))
@@ -499,7 +499,7 @@ Module Module3
                 ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
                 ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                 A.Y = B.Y
                 MyGraphics.DrawLine(ErrorPen, A, B)
 
@@ -512,7 +512,7 @@ Module Module3
                 End If
                 Dim ketasu As Single = DataRange.Length * MyFont.Size
 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                 C.Y = B.Y
                 ' If the text fits over the flat, it is centred there. Otherwise a short "ｑⅠ" mark
                 ' is drawn on the flat, and the full "※" text is placed left-aligned past the
@@ -539,8 +539,8 @@ Module Module3
                 ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
 
                 ' qⅡ arrows start at the foot of the embankment slope.
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 MyGraphics.DrawLine(ErrorPen, A, B)
@@ -556,8 +556,8 @@ Module Module3
                     MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
                 Loop
 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
-                A.Y = Height - MarginY - (計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
+                A.Y = Height - MarginY - (計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 ' The arrow at the top corner of the slope is drawn separately from the loop.
@@ -566,8 +566,8 @@ Module Module3
                 ' 矢印の上端を結ぶ線を書く
                 ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
                 ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
-                A.Y = Height - MarginY - 計算条件.擁壁形状.璧高 * Scale - sv / 2
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
+                A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv / 2
                 ' This joins the arrow tops from the slope foot to the slope top, parallel to the
                 ' slope.
                 MyGraphics.DrawLine(ErrorPen, A.X, A.Y, B.X, B.Y)
@@ -610,8 +610,8 @@ Module Module3
                 ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
                 ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
                 '寸法線①
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
-                A.Y = Height - MarginY - (計算条件.擁壁形状.璧高 + 計算条件.擁壁形状.盛高) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
+                A.Y = Height - MarginY - (計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 MyGraphics.DrawLine(ErrorPen, A, B)
@@ -633,7 +633,7 @@ Module Module3
                     MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
                 Loop
 
-                A.X = RectX + (計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
+                A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
                 C.X = A.X + (B.X - A.X) / 2
                 C.Y = A.Y
                 ' As above, the qⅢ label counts how many of qⅠ and qⅡ are present.

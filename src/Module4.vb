@@ -6,7 +6,7 @@ Partial Module Module4
     ' ended early, cancelled or failed, still leaves the next job starting at the cover.
     Friend 印刷項目 As Short = 1
 
-    Public Sub PirntDocSet(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+    Public Sub PrintDocSet(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef sender As Object, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
@@ -49,7 +49,7 @@ Partial Module Module4
                 印刷項目 = 印刷項目 + 1
 
             Case 8
-                土圧計算描表画２(計算条件, 計算結果, e)
+                土圧計算表描画２(計算条件, 計算結果, e)
                 e.HasMorePages = True
                 印刷項目 = 印刷項目 + 1
 

@@ -26,7 +26,7 @@ Partial Module Module4
         Dim スケール As Single = 100
 
         壁.天幅 = 0.3  '擁壁形状天幅
-        壁.璧高 = 2.5  '擁壁形状高さ
+        壁.壁高 = 2.5  '擁壁形状高さ
         壁.底幅 = 1.8  '踏み幅
         壁.前Ｎ = 0.3  'N 前面
         壁.背Ｎ = 0.3  'N 背面
@@ -53,8 +53,8 @@ Partial Module Module4
         '===========================================
         p.X = e.PageSettings.Margins.Left + 78.74016F
         p.Y = e.MarginBounds.Height - 551.1811F
-        p1.X = p.X + 壁.璧高 * 壁.前Ｎ * スケール
-        p1.Y = p.Y - 壁.璧高 * スケール
+        p1.X = p.X + 壁.壁高 * 壁.前Ｎ * スケール
+        p1.Y = p.Y - 壁.壁高 * スケール
         '壁　路面から高さ　壁高
         e.Graphics.DrawLine(Black_2, p, p1)
         p = p1
@@ -63,7 +63,7 @@ Partial Module Module4
         p = p1
         ' Y is reset to the base line so the back face runs from the top back corner down to
         ' ground level.
-        p1.X = p.X + 壁.璧高 * 壁.背Ｎ * スケール
+        p1.X = p.X + 壁.壁高 * 壁.背Ｎ * スケール
         p1.Y = e.MarginBounds.Height - 551.1811F
         e.Graphics.DrawLine(Black_2, p, p1)
         ' Back to the front toe so the base line closes the outline.
@@ -75,8 +75,8 @@ Partial Module Module4
         '===========================================
         '   壁座標矢印描画
         '===========================================
-        p.X = e.PageSettings.Margins.Left + 78.74016F + (壁.璧高 * 壁.前Ｎ + 壁.天幅) * スケール
-        p.Y = e.MarginBounds.Height - 551.1811F - 壁.璧高 * スケール
+        p.X = e.PageSettings.Margins.Left + 78.74016F + (壁.壁高 * 壁.前Ｎ + 壁.天幅) * スケール
+        p.Y = e.MarginBounds.Height - 551.1811F - 壁.壁高 * スケール
         ' A 1 m (100 unit) horizontal line runs from the top back corner.
         p1.X = p.X + 1 * スケール
         p1.Y = p.Y

@@ -78,8 +78,8 @@ Partial Module Module4
         ' right of the left margin. Every later point is rebuilt from these same two literals, so
         ' they must change together everywhere.
         myStartPoint.Y = e.MarginBounds.Height - 354.3307F '
-        myEndPoint.X = myStartPoint.X + myJyohekiData.璧高 * myJyohekiData.前Ｎ * i '
-        myEndPoint.Y = myStartPoint.Y - myJyohekiData.璧高 * i '
+        myEndPoint.X = myStartPoint.X + myJyohekiData.壁高 * myJyohekiData.前Ｎ * i '
+        myEndPoint.Y = myStartPoint.Y - myJyohekiData.壁高 * i '
         e.Graphics.DrawLine(myPen, myStartPoint, myEndPoint)
 
         myStartPoint = myEndPoint
@@ -87,7 +87,7 @@ Partial Module Module4
         e.Graphics.DrawLine(myPen, myStartPoint, myEndPoint)
 
         myStartPoint = myEndPoint
-        myEndPoint.X = myStartPoint.X + myJyohekiData.璧高 * myJyohekiData.背Ｎ * i
+        myEndPoint.X = myStartPoint.X + myJyohekiData.壁高 * myJyohekiData.背Ｎ * i
         myEndPoint.Y = e.MarginBounds.Height - 354.3307F
         e.Graphics.DrawLine(myPen, myStartPoint, myEndPoint)
 
@@ -95,8 +95,8 @@ Partial Module Module4
         myStartPoint.Y = e.MarginBounds.Height - 354.3307F
         e.Graphics.DrawLine(myPen, myStartPoint, myEndPoint)
 
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.璧高 * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.壁高 * i
         myEndPoint.X = myStartPoint.X + myJyohekiData.平坦 * i
         myEndPoint.Y = myStartPoint.Y
         e.Graphics.DrawLine(myPen, myStartPoint, myEndPoint)
@@ -119,9 +119,9 @@ Partial Module Module4
         ' m·tan(β/2) to the right. For example, β = 30° gives 0.5·tan15° ≈ 0.134 m, or 13 units.
         pi = rad - ((rad - heisoku) / 2) - rad / 2
         '盛土法面の縁部
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.平坦 + myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.平坦 + myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
         myStartPoint.X = myStartPoint.X + m * Math.Tan(pi) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.璧高 + myJyohekiData.盛高 - m) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.壁高 + myJyohekiData.盛高 - m) * i
         ' myEndPoint.X still holds KF_Str.X from the top flat. The dashed line therefore runs out
         ' to the end of the drawn ground.
         myEndPoint.Y = myStartPoint.Y
@@ -141,8 +141,8 @@ Partial Module Module4
         myStartPoint.Y = e.MarginBounds.Height - 354.3307F
         ' The slip plane rises from the heel at t up to m below the top surface. Its run is rise /
         ' tan t, e.g. a 2.0 m rise gives 1.40 m, or 140 units.
-        myEndPoint.X = myStartPoint.X + (myJyohekiData.盛高 + myJyohekiData.璧高 - m) / Math.Tan(t) * i
-        myEndPoint.Y = myStartPoint.Y - (myJyohekiData.盛高 + myJyohekiData.璧高 - m) * i
+        myEndPoint.X = myStartPoint.X + (myJyohekiData.盛高 + myJyohekiData.壁高 - m) / Math.Tan(t) * i
+        myEndPoint.Y = myStartPoint.Y - (myJyohekiData.盛高 + myJyohekiData.壁高 - m) * i
         myPen2.DashStyle = Drawing.Drawing2D.DashStyle.DashDot
         e.Graphics.DrawLine(myPen2, myStartPoint, myEndPoint)
         myStartPoint = myEndPoint
@@ -179,8 +179,8 @@ Partial Module Module4
         myPen3.EndCap = Drawing2D.LineCap.NoAnchor
 
         ' β 表示
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.平坦 + myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.璧高 * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.平坦 + myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.壁高 * i
         myEndPoint.X = myStartPoint.X + sunpou_siro10 / 0.254F
         myEndPoint.Y = myStartPoint.Y
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)
@@ -205,7 +205,7 @@ Partial Module Module4
         ''''''''''''''''''''　傾斜角α(胸壁角＝nyaku)の表示　''''''''''''''''''''
 
         'α 表示
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
         ' Y is carried over from the β block, which is the top of the wall, so the vertical
         ' reference starts at the crown's back corner.
         myEndPoint.X = myStartPoint.X
@@ -235,9 +235,9 @@ Partial Module Module4
         '土圧
         myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i
         ' This is the point on the back face at a third of the wall height. It is measured back
-        ' from 底幅, so it lies on the drawn face only when 底幅 equals 璧高·前Ｎ + 天幅 + 璧高·背Ｎ.
-        myStartPoint.X = myStartPoint.X - (myJyohekiData.璧高 / 3 * myJyohekiData.背Ｎ) * i               '　2011/04/04 修正
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.璧高 / 3) * i                       '　2011/04/04 修正
+        ' from 底幅, so it lies on the drawn face only when 底幅 equals 壁高·前Ｎ + 天幅 + 壁高·背Ｎ.
+        myStartPoint.X = myStartPoint.X - (myJyohekiData.壁高 / 3 * myJyohekiData.背Ｎ) * i               '　2011/04/04 修正
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.壁高 / 3) * i                       '　2011/04/04 修正
         myEndPoint.X = myStartPoint.X - sunpou_siro10 / 0.254F * Math.Cos(e_alpha)
         myEndPoint.Y = myStartPoint.Y + sunpou_siro10 / 0.254F * Math.Sin(e_alpha)
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)
@@ -279,14 +279,14 @@ Partial Module Module4
 
         'Ｐ表示
         JF_Str.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i
-        JF_Str.X = JF_Str.X - ((myJyohekiData.璧高 / 3) * myJyohekiData.背Ｎ) * i - 19.68504F
-        JF_Str.Y = e.MarginBounds.Height - 354.3307F - ((myJyohekiData.璧高 / 3) * i - 27.559053F)
+        JF_Str.X = JF_Str.X - ((myJyohekiData.壁高 / 3) * myJyohekiData.背Ｎ) * i - 19.68504F
+        JF_Str.Y = e.MarginBounds.Height - 354.3307F - ((myJyohekiData.壁高 / 3) * i - 27.559053F)
         e.Graphics.DrawString("Ｐ", fnt2, Brushes.Black, JF_Str, sf)
 
         'δ表示
         JF_Str.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i
-        JF_Str.X = JF_Str.X - ((myJyohekiData.璧高 / 3) * myJyohekiData.背Ｎ) * i - 51.1811F
-        JF_Str.Y = e.MarginBounds.Height - 354.3307F - ((myJyohekiData.璧高 / 3) * i - 11.811024F)
+        JF_Str.X = JF_Str.X - ((myJyohekiData.壁高 / 3) * myJyohekiData.背Ｎ) * i - 51.1811F
+        JF_Str.Y = e.MarginBounds.Height - 354.3307F - ((myJyohekiData.壁高 / 3) * i - 11.811024F)
         sf.Alignment = StringAlignment.Near
         e.Graphics.DrawString("δ", fnt2, Brushes.Black, JF_Str, sf)
 
@@ -294,10 +294,10 @@ Partial Module Module4
         myPen3.EndCap = Drawing2D.LineCap.NoAnchor
 
         '荷重
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
         ' The extension lines start 6 mm above the wall top and reach 10 mm above the embankment
         ' top.
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.璧高 * i - sunpou_siro3 * 2 / 0.254F
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.壁高 * i - sunpou_siro3 * 2 / 0.254F
         myEndPoint.X = myStartPoint.X
         myEndPoint.Y = myStartPoint.Y - myJyohekiData.盛高 * i - sunpou_siro10 / 0.254F
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)                                                        '荷重直線部
@@ -311,14 +311,14 @@ Partial Module Module4
         myStartPoint.Y = myStartPoint.Y - myJyohekiData.盛高 * i
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)                                                        '荷重直線下部
 
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i + ((myJyohekiData.盛高 + myJyohekiData.璧高 - m) / Math.Tan(t)) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i + ((myJyohekiData.盛高 + myJyohekiData.壁高 - m) / Math.Tan(t)) * i
         myEndPoint.X = myStartPoint.X
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)                                                        '荷重直線すべり面交点部
 
         ' b1 ' b4と書いているものは実際は'b1と'b4である(コード上で'が使えない為)
         myPen3.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
         myPen3.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
         ' The dimension line's Y comes from the extension lines' upper end.
         myStartPoint.Y = myEndPoint.Y
         myEndPoint.X = myStartPoint.X + myJyohekiData.平坦 * i
@@ -349,7 +349,7 @@ Partial Module Module4
         e.Graphics.DrawString("ｂ２", fnt2, Brushes.Black, JF_Str, sf)
 
         myStartPoint.X = myEndPoint.X
-        myEndPoint.X = (e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i) + ((myJyohekiData.盛高 + myJyohekiData.璧高 - m) / Math.Tan(t)) * i
+        myEndPoint.X = (e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i) + ((myJyohekiData.盛高 + myJyohekiData.壁高 - m) / Math.Tan(t)) * i
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)
 
         '影響幅b3表示
@@ -371,8 +371,8 @@ Partial Module Module4
         ' of the points can shift it by a tenth.
         FUKE = (KF_Str.X - myStartPoint.X) / 10
         myPen2.CustomStartCap = New Drawing2D.AdjustableArrowCap(7, 7, True)
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.璧高 * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.壁高 * i
         myEndPoint.X = myStartPoint.X
         myEndPoint.Y = myStartPoint.Y - sunpou_siro3 / 0.254F
         '平坦
@@ -391,7 +391,7 @@ Partial Module Module4
         Loop While myStartPoint.X <= Naru
         ' This drops the arrowhead so the tail line joining the arrows is plain.
         myPen2.StartCap = Drawing2D.LineCap.NoAnchor
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅) * i
         myStartPoint.Y = myEndPoint.Y
         myEndPoint.X = myStartPoint.X + (myJyohekiData.平坦 * i)
         e.Graphics.DrawLine(myPen2, myStartPoint, myEndPoint)
@@ -419,8 +419,8 @@ Partial Module Module4
         Loop While myStartPoint.X <= Naru
         myPen2.StartCap = Drawing2D.LineCap.NoAnchor
         ' b4 
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.璧高 * i - sunpou_siro3 / 0.254F
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - myJyohekiData.壁高 * i - sunpou_siro3 / 0.254F
         myEndPoint.X = myStartPoint.X + myJyohekiData.盛高 * myJyohekiData.盛Ｎ * i
         myEndPoint.Y = myStartPoint.Y - myJyohekiData.盛高 * i
         e.Graphics.DrawLine(myPen2, myStartPoint, myEndPoint)
@@ -434,8 +434,8 @@ Partial Module Module4
         myPen2.CustomStartCap = New Drawing2D.AdjustableArrowCap(7, 7, True)
         Dim HUKE As Short
         ' 補正
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
-        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.璧高 + myJyohekiData.盛高) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
+        myStartPoint.Y = e.MarginBounds.Height - 354.3307F - (myJyohekiData.壁高 + myJyohekiData.盛高) * i
         myEndPoint.X = myStartPoint.X
         myEndPoint.Y = myStartPoint.Y - sunpou_siro3 / 0.254F
 
@@ -452,7 +452,7 @@ Partial Module Module4
         ' b4はb1dash、thを表している
         ' (b1dash:見づらい為縮小) ペン幅の変更せず
         ' b1→b4
-        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.璧高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
+        myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + (myJyohekiData.壁高 * myJyohekiData.前Ｎ + myJyohekiData.天幅 + myJyohekiData.平坦 + myJyohekiData.盛高 * myJyohekiData.盛Ｎ) * i
         myStartPoint.Y = myEndPoint.Y
         ' After the For loop, X sits one FUKE past the last arrow. This step pulls the tail line
         ' back onto it.
@@ -490,7 +490,7 @@ Partial Module Module4
         Dim JFL As Single
         ' This is the slip plane length. For a rise of 2.0 m it is 2.0 / sin55° ≈ 2.44 m, or 244
         ' units.
-        JFL = (myJyohekiData.盛高 + myJyohekiData.璧高 - m) / Math.Sin(t)
+        JFL = (myJyohekiData.盛高 + myJyohekiData.壁高 - m) / Math.Sin(t)
         myStartPoint.X = JFL * i
         myEndPoint.X = myStartPoint.X
         e.Graphics.DrawLine(myPen3, myStartPoint, myEndPoint)
@@ -604,7 +604,7 @@ Partial Module Module4
         '土圧及び自重図の解説
         myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i + 39.37008F
         ' This resolves to 10 mm above mid-height of the wall and 10 mm right of the heel.
-        myStartPoint.Y = e.MarginBounds.Height - 314.96063F - (myJyohekiData.璧高 * i) / 2 - 78.74016F
+        myStartPoint.Y = e.MarginBounds.Height - 314.96063F - (myJyohekiData.壁高 * i) / 2 - 78.74016F
         myEndPoint.X = myStartPoint.X
         myEndPoint.Y = myStartPoint.Y + 59.055115F
         ' This end cap stays on myPen2 and also heads the Wκh arrow.
@@ -615,7 +615,7 @@ Partial Module Module4
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Near
         JF_Str.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i + 19.68504F
-        JF_Str.Y = e.MarginBounds.Height - 314.96063F - (myJyohekiData.璧高 * i) / 2 - 39.37008F
+        JF_Str.Y = e.MarginBounds.Height - 314.96063F - (myJyohekiData.壁高 * i) / 2 - 39.37008F
         e.Graphics.DrawString("Ｗ", fnt2, Brushes.Black, JF_Str, sf)
 
         ' Wh
@@ -631,7 +631,7 @@ Partial Module Module4
         ' Wc 
         myStartPoint.X = e.PageSettings.Margins.Left + 39.37008F + myJyohekiData.底幅 * i / 2
         ' This resolves to mid-height of the wall at half the base width.
-        myStartPoint.Y = e.MarginBounds.Height - 275.59055F - (myJyohekiData.璧高 * i) / 2 - 78.74016F
+        myStartPoint.Y = e.MarginBounds.Height - 275.59055F - (myJyohekiData.壁高 * i) / 2 - 78.74016F
         myEndPoint.X = myStartPoint.X
         myEndPoint.Y = myStartPoint.Y + 47.244095F
         myPen2.CustomEndCap = New Drawing2D.AdjustableArrowCap(7, 7, True)

@@ -262,7 +262,7 @@ Partial Module Module4
     ''' Prints the formulas for where the resultant acts, Ya = H / 3 and Xa = B − 背面勾配 × Ya, with
     ''' values substituted. Ya and Xa are printed from 計算結果, not computed here.
     ''' </summary>
-    Private Sub 土圧計算描表画２(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub 土圧計算表描画２(ByRef 計算条件 As Class1.計算条件, ByRef 計算結果 As Class1.計算結果, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim p1 As New Point
         Dim p2 As New Point
         Dim p3 As New Point
@@ -333,8 +333,8 @@ Partial Module Module4
 
         p1.X = p2.X + (p3.X - p2.X) / 2
         p1.Y = p2.Y
-        ' Shows 璧高 over 3, but the result printed below is 主働土圧.Ya.
-        e.Graphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), Font_11, Brushes.Black, p1, sf)
+        ' Shows 壁高 over 3, but the result printed below is 主働土圧.Ya.
+        e.Graphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), Font_11, Brushes.Black, p1, sf)
         sf.LineAlignment = StringAlignment.Near
         e.Graphics.DrawString("3", Font_11, Brushes.Black, p1, sf)
 

@@ -442,7 +442,7 @@ Partial Module Module4
 
         '文字表示用書式フォーマット
         Dim sf As New StringFormat()
-        Dim hを As Single = 3   '荷重の入力高さ [m]
+        Dim h As Single = 3   '荷重の入力高さ [m]
 
         Dim fs As Class1.形状
 
@@ -462,7 +462,7 @@ Partial Module Module4
         ' 2.5×0.3 + top 0.3 + back batter 0.75 = 1.8 m, which equals 底幅, so the B/2 and B/3 marks
         ' line up with the outline only while these stay consistent.
         fs.天幅 = 0.3   '擁壁天幅 [m]
-        fs.璧高 = 2.5   '壁高 [m]
+        fs.壁高 = 2.5   '壁高 [m]
         fs.底幅 = 1.8   '底幅 [m]
         fs.前Ｎ = 0.3   '前部法勾配 [-]
         fs.背Ｎ = 0.3   '後部法勾配 [-]
@@ -488,8 +488,8 @@ Partial Module Module4
         pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F
         pos1.Y = e.MarginBounds.Height - 10 * 指向角 / 0.254F
 
-        pos2.X = pos1.X + fs.璧高 * fs.前Ｎ * Scale
-        pos2.Y = pos1.Y - fs.璧高 * Scale
+        pos2.X = pos1.X + fs.壁高 * fs.前Ｎ * Scale
+        pos2.Y = pos1.Y - fs.壁高 * Scale
 
         e.Graphics.DrawLine(pen3, pos1, pos2) '擁壁前面
 
@@ -500,7 +500,7 @@ Partial Module Module4
         e.Graphics.DrawLine(pen3, pos1, pos2) '擁壁天端
 
         pos1 = pos2
-        pos2.X = pos1.X + fs.璧高 * fs.背Ｎ * Scale
+        pos2.X = pos1.X + fs.壁高 * fs.背Ｎ * Scale
         pos2.Y = e.MarginBounds.Height - 10 * 指向角 / 0.254F
         e.Graphics.DrawLine(pen3, pos1, pos2) '擁壁背面
 
@@ -512,10 +512,10 @@ Partial Module Module4
         e.Graphics.DrawLine(pen3, pos1, pos2) '擁壁底版
 
         '盛土部の描画
-        pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.璧高 * fs.前Ｎ + fs.天幅) * Scale
+        pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.壁高 * fs.前Ｎ + fs.天幅) * Scale
         ' The fill starts at the top of the back face: front batter plus top width from the left
         ' edge.
-        pos1.Y = e.MarginBounds.Height - 10 * 指向角 / 0.254F - fs.璧高 * Scale
+        pos1.Y = e.MarginBounds.Height - 10 * 指向角 / 0.254F - fs.壁高 * Scale
 
         pos2.X = pos1.X + fs.盛高 * fs.盛Ｎ * Scale
         pos2.Y = pos1.Y - fs.盛高 * Scale
@@ -550,10 +550,10 @@ Partial Module Module4
 
         'd
         pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F
-        ' hを is used as millimetres here: the extension lines start 3 mm below the base.
-        pos1.Y = k1 + hを / 0.254F
+        ' h is used as millimetres here: the extension lines start 3 mm below the base.
+        pos1.Y = k1 + h / 0.254F
         pos2.X = pos1.X
-        pos2.Y = k1 + (10 + hを) / 0.254F
+        pos2.Y = k1 + (10 + h) / 0.254F
         e.Graphics.DrawLine(pen4, pos1, pos2)
 
         'e
@@ -561,7 +561,7 @@ Partial Module Module4
         ' pos1.Y is still k1 + 3 mm. The d/e and B/2 ticks stop at the 8 mm dimension line, while
         ' the outer ticks reach the 13 mm B line.
         pos2.X = pos1.X
-        pos2.Y = k1 + (5 + hを) / 0.254F
+        pos2.Y = k1 + (5 + h) / 0.254F
         e.Graphics.DrawLine(pen4, pos1, pos2) '偏心量e
 
         'Ｂ／２
@@ -572,14 +572,14 @@ Partial Module Module4
         'Ｂ
         pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 * Scale
         pos2.X = pos1.X
-        pos2.Y = k1 + (10 + hを) / 0.254F
+        pos2.Y = k1 + (10 + h) / 0.254F
         e.Graphics.DrawLine(pen4, pos1, pos2)
 
         'ｄ
         pen4.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
         pen4.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
         pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F
-        pos1.Y = k1 + (5 + hを) / 0.254F
+        pos1.Y = k1 + (5 + h) / 0.254F
         pos2.X = pos1.X + fs.底幅 / 3 * Scale
         pos2.Y = pos1.Y
         e.Graphics.DrawLine(pen4, pos1, pos2)
@@ -596,7 +596,7 @@ Partial Module Module4
 
         'Ｂ
         pos1.X = e.PageSettings.Margins.Left + 15 / 0.254F
-        pos1.Y = k1 + (10 + hを) / 0.254F
+        pos1.Y = k1 + (10 + h) / 0.254F
         pos2.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 * Scale
         pos2.Y = pos1.Y
         e.Graphics.DrawLine(pen4, pos1, pos2)
@@ -607,14 +607,14 @@ Partial Module Module4
         ' Each label sits above its dimension line, centred in its span. With B = 1.8, d is at 0.3
         ' m, e at 0.75 m and B/2 at 1.35 m.
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 3) / 2 * Scale
-        pos3.Y = k1 + (5 + hを) / 0.254F
+        pos3.Y = k1 + (5 + h) / 0.254F
         e.Graphics.DrawString("ｄ", font9, Brushes.Black, CType(pos3, PointF), sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 3 + ((fs.底幅 / 2 - fs.底幅 / 3) / 2)) * Scale
         e.Graphics.DrawString("ｅ", font9, Brushes.Black, CType(pos3, PointF), sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 2 + ((fs.底幅 - fs.底幅 / 2) / 2)) * Scale
         e.Graphics.DrawString("Ｂ／２", font9, Brushes.Black, CType(pos3, PointF), sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 / 2 * Scale
-        pos3.Y = k1 + (10 + hを) / 0.254F
+        pos3.Y = k1 + (10 + h) / 0.254F
         e.Graphics.DrawString("Ｂ", font9, Brushes.Black, CType(pos3, PointF), sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 / 2 * Scale
         ' Ｒ is placed at the top of the B/2 axis, not at the arrow's start.

@@ -35,7 +35,7 @@ Partial Module Module4
         Dim 分割 As Short = 5
         Dim i As Short
         ｋ.天幅 = 0.3
-        ｋ.璧高 = 2.5
+        ｋ.壁高 = 2.5
         ｋ.底幅 = 1.8
         ｋ.前Ｎ = 0.3
         ｋ.背Ｎ = 0.3
@@ -61,19 +61,19 @@ Partial Module Module4
         ' 59.055115 is 15 mm, 590.55115 is 150 mm, 629.92126 is 160 mm and 551.1811 is 140 mm.
         ' Heights are measured up from MarginBounds.Height, not down from the margin top.
         Sp1.Y = e.MarginBounds.Height - 590.55115F
-        Ep1.X = Sp1.X + ｋ.璧高 * ｋ.前Ｎ * MapScale
-        Ep1.Y = Sp1.Y - ｋ.璧高 * MapScale
+        Ep1.X = Sp1.X + ｋ.壁高 * ｋ.前Ｎ * MapScale
+        Ep1.Y = Sp1.Y - ｋ.壁高 * MapScale
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
         Sp1 = Ep1
         Ep1.X = Sp1.X + ｋ.天幅 * MapScale
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
         Sp1 = Ep1
-        Ep1.X = Sp1.X + ｋ.璧高 * ｋ.背Ｎ * MapScale
+        Ep1.X = Sp1.X + ｋ.壁高 * ｋ.背Ｎ * MapScale
         Ep1.Y = e.MarginBounds.Height - 590.55115F
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
 
         ' Ep1 still holds the heel from the back face, so this base line is only right if it
-        ' follows that step. The heel lands at 璧高 × (前Ｎ + 背Ｎ) + 天幅 = 2.5 × 0.6 + 0.3 = 1.8, which
+        ' follows that step. The heel lands at 壁高 × (前Ｎ + 背Ｎ) + 天幅 = 2.5 × 0.6 + 0.3 = 1.8, which
         ' must equal 底幅 or the B/3, B/2 and B marks will miss the drawn heel.
         Sp1.X = e.PageSettings.Margins.Left + 59.055115F
         Sp1.Y = e.MarginBounds.Height - 590.55115F
@@ -81,27 +81,27 @@ Partial Module Module4
 
         Sp1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2
         Sp1.Y = e.MarginBounds.Height - 590.55115F
-        Ep1.X = Sp1.X + ｋ.璧高 * ｋ.前Ｎ * MapScale
-        Ep1.Y = Sp1.Y - ｋ.璧高 * MapScale
+        Ep1.X = Sp1.X + ｋ.壁高 * ｋ.前Ｎ * MapScale
+        Ep1.Y = Sp1.Y - ｋ.壁高 * MapScale
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
         Sp1 = Ep1
         Ep1.X = Sp1.X + ｋ.天幅 * MapScale
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
         Sp1 = Ep1
-        Ep1.X = Sp1.X + ｋ.璧高 * ｋ.背Ｎ * MapScale
+        Ep1.X = Sp1.X + ｋ.壁高 * ｋ.背Ｎ * MapScale
         Ep1.Y = e.MarginBounds.Height - 590.55115F
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
         Sp1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2
         Sp1.Y = e.MarginBounds.Height - 590.55115F
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
 
-        Sp1.X = e.PageSettings.Margins.Left + 59.055115F + (ｋ.璧高 * ｋ.前Ｎ + ｋ.天幅) * MapScale
-        Sp1.Y = e.MarginBounds.Height - 590.55115F - ｋ.璧高 * MapScale
+        Sp1.X = e.PageSettings.Margins.Left + 59.055115F + (ｋ.壁高 * ｋ.前Ｎ + ｋ.天幅) * MapScale
+        Sp1.Y = e.MarginBounds.Height - 590.55115F - ｋ.壁高 * MapScale
         Ep1.X = Sp1.X + 1 * MapScale
         Ep1.Y = Sp1.Y
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)
-        Sp1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2 + (ｋ.璧高 * ｋ.前Ｎ + ｋ.天幅) * MapScale
-        Sp1.Y = e.MarginBounds.Height - 590.55115F - ｋ.璧高 * MapScale
+        Sp1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2 + (ｋ.壁高 * ｋ.前Ｎ + ｋ.天幅) * MapScale
+        Sp1.Y = e.MarginBounds.Height - 590.55115F - ｋ.壁高 * MapScale
         Ep1.X = Sp1.X + 1 * MapScale
         Ep1.Y = Sp1.Y
         e.Graphics.DrawLine(BlackPen, Sp1, Ep1)

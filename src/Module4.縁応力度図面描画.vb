@@ -44,7 +44,7 @@ Partial Module Module4
         Dim Scale_l As Single = 80
 
         Kz.天幅 = 計算条件.擁壁形状.天幅     '[mm]
-        Kz.璧高 = 計算条件.擁壁形状.璧高     '[m]
+        Kz.壁高 = 計算条件.擁壁形状.壁高     '[m]
         Kz.底幅 = 計算条件.擁壁形状.底幅     '[m]
         Kz.前Ｎ = 計算条件.擁壁形状.前Ｎ     '[-]
         Kz.背Ｎ = 計算条件.擁壁形状.背Ｎ     '[-]
@@ -68,9 +68,9 @@ Partial Module Module4
         e.Graphics.DrawString("１）無筋コンクリート断面の縁応力度に対する安全性の照査", fn14, Brushes.Black, Ph, sf)
 
         '作画基点
-        Dim Ha = Kz.璧高 + Kz.盛高
+        Dim Ha = Kz.壁高 + Kz.盛高
         ' The added 1.0 is the 1 m of fill crest drawn past the slope.
-        Dim La As Single = Kz.璧高 * Kz.前Ｎ + Kz.天幅 + Kz.平坦 + Kz.盛高 * Kz.盛Ｎ + 1.0
+        Dim La As Single = Kz.壁高 * Kz.前Ｎ + Kz.天幅 + Kz.平坦 + Kz.盛高 * Kz.盛Ｎ + 1.0
         ' Scale_l is page units per metre. It fits the height Ha into the margin height less the
         ' 160 mm kept for the stress diagram and formula text.
         Scale_l = (e.MarginBounds.Height - (100 + 10 + Ksz + 30) / 0.254!) / Ha
@@ -86,8 +86,8 @@ Partial Module Module4
         P0.Y = e.MarginBounds.Height - ((100 + 10) / 0.254!)
 
         '背面グラフ描画(底辺部)
-        P1.X = P0.X + (Kz.璧高 * Kz.前Ｎ * Scale_l)
-        P1.Y = P0.Y - (Kz.璧高 * Scale_l)
+        P1.X = P0.X + (Kz.壁高 * Kz.前Ｎ * Scale_l)
+        P1.Y = P0.Y - (Kz.壁高 * Scale_l)
         e.Graphics.DrawLine(pn_gt, P0, P1) '起点から第１点までの直線
         P0 = P1
 
@@ -97,7 +97,7 @@ Partial Module Module4
         P0 = P1
 
         '背面勾配部
-        P1.X = P0.X + (Kz.璧高 * Kz.背Ｎ * Scale_l)
+        P1.X = P0.X + (Kz.壁高 * Kz.背Ｎ * Scale_l)
         ' Y goes back to the base line, so the back slope ends on the bottom edge.
         P1.Y = e.MarginBounds.Height - ((100 + 10) / 0.254!) '擁壁下端鉛直線なし時
         e.Graphics.DrawLine(pn_gt, P0, P1) '起点から第１点までの直線
@@ -112,10 +112,10 @@ Partial Module Module4
             ' The fill starts at the top back corner of the wall: the front-slope run plus the top
             ' width.
             P0.X = e.PageSettings.Margins.Left + 30 / 0.254! _
-            + (Kz.璧高 * Kz.前Ｎ + Kz.天幅) * Scale_l
+            + (Kz.壁高 * Kz.前Ｎ + Kz.天幅) * Scale_l
 
             P0.Y = e.MarginBounds.Height - (100 + 10) / 0.254! _
-                    - Kz.璧高 * Scale_l
+                    - Kz.壁高 * Scale_l
 
             If (Kz.平坦 > 0) Then
 
@@ -144,10 +144,10 @@ Partial Module Module4
         Else
 
             P0.X = e.PageSettings.Margins.Left + 30 / 0.254! _
-            + (Kz.璧高 * Kz.前Ｎ + Kz.天幅) * Scale_l
+            + (Kz.壁高 * Kz.前Ｎ + Kz.天幅) * Scale_l
 
             P0.Y = e.MarginBounds.Height - (100 + 10) / 0.254! _
-                   - Kz.璧高 * Scale_l
+                   - Kz.壁高 * Scale_l
 
             P1.X = P0.X + (1.0F * Scale_l)
             P1.Y = P0.Y
@@ -162,7 +162,7 @@ Partial Module Module4
         ' The centre line runs from 1/5 of the wall height down to 5 mm below the base line.
         P0.Y = e.MarginBounds.Height _
                 - ((100 + 10) / 0.254! _
-                + Kz.璧高 / 5 * Scale_l)  '5分の1位置
+                + Kz.壁高 / 5 * Scale_l)  '5分の1位置
 
         P1.X = P0.X '中央位置
         P1.Y = e.MarginBounds.Height - ((100 + 5) / 0.254!)
@@ -175,7 +175,7 @@ Partial Module Module4
 
         P0.Y = e.MarginBounds.Height - _
                 ((100 + 10) / 0.254! _
-                + Kz.璧高 / 3 * Scale_l)
+                + Kz.壁高 / 3 * Scale_l)
 
         P1.X = P0.X
         P1.Y = e.MarginBounds.Height - ((100 + 10) / 0.254!)
@@ -199,8 +199,8 @@ Partial Module Module4
             ' Rt is a Rectangle, so these Single values are rounded to whole page units. The arc
             ' is the upper half of a circle of diameter wall height / 3, centred on the base
             ' centre.
-            Rt.Width = Abs(Kz.璧高 / 3 * Scale_l)
-            Rt.Height = Abs(Kz.璧高 / 3 * Scale_l)
+            Rt.Width = Abs(Kz.壁高 / 3 * Scale_l)
+            Rt.Height = Abs(Kz.壁高 / 3 * Scale_l)
             Rt.X = e.PageSettings.Margins.Left + 30 / 0.254! _
                    + Kz.底幅 / 2 * Scale_l _
                    - Rt.Width / 2
@@ -347,7 +347,7 @@ Partial Module Module4
 
         Pt.Y = e.MarginBounds.Height _
                - ((100 + 10) / 0.254! _
-               + Kz.璧高 / 3 * Scale_l)
+               + Kz.壁高 / 3 * Scale_l)
 
         e.Graphics.DrawString("Ｎ", fn10, Brushes.Black, Pt, sf)
 
@@ -395,7 +395,7 @@ Partial Module Module4
 
             P0.Y = e.MarginBounds.Height - _
                     ((100 + 10) / 0.254! _
-                    + Kz.璧高 / 5 * Scale_l)
+                    + Kz.壁高 / 5 * Scale_l)
 
             P1.X = e.PageSettings.Margins.Left + 30 / 0.254! _
                    + (Kz.底幅 / 2 - 計算結果.応力荷重集計.e / 1000) * Scale_l

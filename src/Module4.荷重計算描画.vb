@@ -102,7 +102,7 @@ Partial Module Module4
         sPoint1.X = sPoint2.X + (sPoint3.X - sPoint2.X) / 2
         sPoint1.Y = sPoint2.Y
 
-        e.Graphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
+        e.Graphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
 
         sf.LineAlignment = StringAlignment.Near
 
@@ -306,7 +306,7 @@ Partial Module Module4
         sPoint1.X = sPoint2.X + (sPoint3.X - sPoint2.X) / 2
         sPoint1.Y = sPoint2.Y
 
-        e.Graphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
+        e.Graphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
 
         sf.LineAlignment = StringAlignment.Near
 
@@ -445,7 +445,7 @@ Partial Module Module4
         sPoint1.X = sPoint2.X + (sPoint3.X - sPoint2.X) / 2
         sPoint1.Y = sPoint2.Y
 
-        e.Graphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
+        e.Graphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), Font6, Brushes.Black, sPoint1, sf)
 
         sf.LineAlignment = StringAlignment.Near
 

@@ -57,7 +57,7 @@ Partial Module Module4
         e.Graphics.DrawString("擁　壁　高 ：Ｈ", fnt11, Brushes.Black, p, sf)
         sf.Alignment = StringAlignment.Far
         p.X = e.PageSettings.Margins.Left + 750 * 0.3937008F
-        e.Graphics.DrawString(Format(計算条件.擁壁形状.璧高, "#,##0.000"), fnt11, Brushes.Black, p, sf)
+        e.Graphics.DrawString(Format(計算条件.擁壁形状.壁高, "#,##0.000"), fnt11, Brushes.Black, p, sf)
         sf.Alignment = StringAlignment.Near
         p.X = e.PageSettings.Margins.Left + 800 * 0.3937008F
         e.Graphics.DrawString("m", fnt11, Brushes.Black, p, sf)

@@ -91,13 +91,13 @@ Partial Module Module4
         ' Horizontal extent of the shape: front slope run, crest, flat part and embankment slope
         ' run, but never less than the base width.
         Dim 比率１ As Single
-        比率１ = 計算条件.擁壁形状.璧高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ
+        比率１ = 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ
         If 比率１ < 計算条件.擁壁形状.底幅 Then
             比率１ = 計算条件.擁壁形状.底幅
         End If
 
         Dim 比率 As Single
-        比率 = 計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.璧高
+        比率 = 計算条件.擁壁形状.盛高 + 計算条件.擁壁形状.壁高
         ' A shape wider than it is tall is scaled to the margin width over 図形右端座標. Otherwise its
         ' height is fixed at 140 mm; for example, a 400 px tall image gives 1.378, so a 300 px
         ' width prints at 413.

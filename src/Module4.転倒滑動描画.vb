@@ -14,7 +14,7 @@ Partial Module Module4
         Dim Font3 As New Font("ＭＳ　ゴシック", 11)
         Dim StringFormat1 As New StringFormat
         Dim strFuhyoji As String
-        Dim brsColer As Brush
+        Dim brsColor As Brush
         StringFormat1.Alignment = StringAlignment.Near
 
         ' Margins are in hundredths of an inch; 39.37008 is 1 cm in those units.
@@ -64,15 +64,15 @@ Partial Module Module4
             ' The test uses the unrounded values, so the printed three-decimal figures can look
             ' equal while the verdict is still NG.
             strFuhyoji = Format(計算結果.安定結果.e, "#,##0.000") & "m ≦"
-            brsColer = Brushes.Blue
+            brsColor = Brushes.Blue
             ' The pen colour tints the fraction bar so it matches the verdict text.
             Pen1.Brush = Brushes.Blue
         Else
             strFuhyoji = Format(計算結果.安定結果.e, "#,##0.000") & "m ＞"
-            brsColer = Brushes.Red
+            brsColor = Brushes.Red
             Pen1.Brush = Brushes.Red
         End If
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
         PointF2.X = e.PageSettings.Margins.Left + 157.48032F
         PointF2.Y = PointF1.Y
         PointF3.X = e.PageSettings.Margins.Left + 216.53543F
@@ -83,13 +83,13 @@ Partial Module Module4
         PointF1.X = PointF2.X + (PointF3.X - PointF2.X) / 2
         PointF1.Y = PointF2.Y
         strFuhyoji = Format(計算条件.擁壁形状.底幅, "#,##0.000")
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
         If 計算条件.地震荷重.κh = 0 Then
             StringFormat1.LineAlignment = StringAlignment.Near
-            e.Graphics.DrawString("6", Font3, brsColer, PointF1, StringFormat1)
+            e.Graphics.DrawString("6", Font3, brsColor, PointF1, StringFormat1)
         Else
             StringFormat1.LineAlignment = StringAlignment.Near
-            e.Graphics.DrawString("3", Font3, brsColer, PointF1, StringFormat1)
+            e.Graphics.DrawString("3", Font3, brsColor, PointF1, StringFormat1)
         End If
         StringFormat1.Alignment = StringAlignment.Near
         StringFormat1.LineAlignment = StringAlignment.Center
@@ -108,7 +108,7 @@ Partial Module Module4
                 strFuhyoji = "＝" & Format(計算条件.擁壁形状.底幅 / 3, "#,##0.000") & "m ・・・・ＮＧ"
             End If
         End If
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
 
         StringFormat1.Alignment = StringAlignment.Near
         PointF1.X = e.PageSettings.Margins.Left + 39.37008F
@@ -153,13 +153,13 @@ Partial Module Module4
         e.Graphics.DrawString(strFuhyoji, Font3, Brushes.Black, PointF1, StringFormat1)
         ' The substitution row is drawn in black; only the final result row carries the verdict
         ' colour.
-        brsColer = Brushes.Black
+        brsColor = Brushes.Black
 
         StringFormat1.LineAlignment = StringAlignment.Center
         PointF1.X = e.PageSettings.Margins.Left + 173.22835F
         ' Four line heights of space leave room for the stacked numerator and denominator above.
         PointF1.Y = PointF2.Y + Font3.GetHeight * 4
-        e.Graphics.DrawString("＝", Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString("＝", Font3, brsColor, PointF1, StringFormat1)
         PointF2.X = e.PageSettings.Margins.Left + 196.85039F
         PointF2.Y = PointF1.Y
         PointF3.X = e.PageSettings.Margins.Left + 433.07086F
@@ -181,20 +181,20 @@ Partial Module Module4
             strFuhyoji = strFuhyoji & Format(計算条件.支持地盤.Ｃb, "0.000") & "×"
             strFuhyoji = strFuhyoji & Format(計算結果.安定結果.Be, "#,##0.000")
         End If
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
         StringFormat1.LineAlignment = StringAlignment.Near
         strFuhyoji = Format(計算結果.荷重集計.ΣH, "#,##0.000")
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
 
 
         ' The allowed sliding factor is 1.5 for ordinary loading and 1.2 when κh > 0. Keep these
         ' values in step with the branches that print the verdict.
         If (計算条件.地震荷重.κh = 0 And 計算結果.安定結果.Fs >= 1.5) Or _
                 (計算条件.地震荷重.κh > 0 And 計算結果.安定結果.Fs >= 1.2) Then
-            brsColer = Brushes.Blue
+            brsColor = Brushes.Blue
             Pen1.Brush = Brushes.Blue
         Else
-            brsColer = Brushes.Red
+            brsColor = Brushes.Red
             Pen1.Brush = Brushes.Red
         End If
         StringFormat1.Alignment = StringAlignment.Near
@@ -203,7 +203,7 @@ Partial Module Module4
         ' PointF2.Y still holds the substitution row, so the result row lands four line heights
         ' below it.
         PointF1.Y = PointF2.Y + Font3.GetHeight * 4
-        e.Graphics.DrawString("＝", Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString("＝", Font3, brsColor, PointF1, StringFormat1)
         PointF1.X = e.PageSettings.Margins.Left + 196.85039F
         If 計算条件.地震荷重.κh = 0 Then
             If 計算結果.安定結果.Fs >= 1.5 Then
@@ -218,7 +218,7 @@ Partial Module Module4
                 strFuhyoji = Format(計算結果.安定結果.Fs, "0.000") & "＜" & Format(1.2, "0.0") & "・・・・ＮＧ"
             End If
         End If
-        e.Graphics.DrawString(strFuhyoji, Font3, brsColer, PointF1, StringFormat1)
+        e.Graphics.DrawString(strFuhyoji, Font3, brsColor, PointF1, StringFormat1)
 
         Pen1.Dispose()
         Font1.Dispose()

@@ -69,7 +69,7 @@ Public Class 画面の仕事
         画面.条件TabCtr.SelectedIndex = 1
         With 画面
             Assert.Equal("1:0.033", .背ＮLbl.Text)
-            Assert.Equal("69.000", .荷重集計DataGridw.Rows(0).Cells(1).FormattedValue)
+            Assert.Equal("69.000", .荷重集計DataGrdVw.Rows(0).Cells(1).FormattedValue)
             Assert.Equal("69.000", .躯体重量Lbl.Text)
             Assert.True(.土圧解析Table.Rows.Count > 0)
             Assert.Equal(3, .荷重集計Table.Rows.Count)
@@ -132,7 +132,7 @@ Public Class 画面の仕事
             Assert.Equal(0.5F, CSng(.μTxtBox.Text))
             Assert.Equal(0.5F, CSng(.天幅TxtBox.Text))
             Assert.Equal(1.5F, CSng(.底幅TxtBox.Text))
-            Assert.Equal(3.0F, CSng(.璧高TxtBox.Text))
+            Assert.Equal(3.0F, CSng(.壁高TxtBox.Text))
             Assert.Equal(0.3D, .前ＮNumUpDwn.Value)
             Assert.Equal(1, .地震規模CmbBox.SelectedIndex)
             Assert.Equal("0.12", .水平震度TxtBox.Text)

@@ -23,7 +23,7 @@ Module 画面操作
     End Function
 
     ''' <summary>
-    ''' 典型的な擁壁（天幅 0.5、底幅 1.5、璧高 3、前Ｎ 0.3、砂質土、砂質地盤 中位なもの、μ 0.5、常時）を入れる。
+    ''' 典型的な擁壁（天幅 0.5、底幅 1.5、壁高 3、前Ｎ 0.3、砂質土、砂質地盤 中位なもの、μ 0.5、常時）を入れる。
     ''' </summary>
     Sub 典型例を入力(ByVal 画面 As Form1)
         With 画面
@@ -33,7 +33,7 @@ Module 画面操作
             .μTxtBox.Text = "0.5"
             .天幅TxtBox.Text = "0.5"
             .底幅TxtBox.Text = "1.5"
-            .璧高TxtBox.Text = "3"
+            .壁高TxtBox.Text = "3"
             .前ＮNumUpDwn.Value = 0.3D
         End With
     End Sub

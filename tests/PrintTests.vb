@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' 計算書の印刷（Module4.PirntDocSet）。プリンターは使わず、画像の Graphics に描く。
+''' 計算書の印刷（Module4.PrintDocSet）。プリンターは使わず、画像の Graphics に描く。
 ''' </summary>
 Public Class 計算書の印刷
 
@@ -19,7 +19,7 @@ Public Class 計算書の印刷
             For ページ As Integer = 1 To 14
                 g.Clear(Color.White)
                 Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings)
-                PirntDocSet(条件, 結果, 画面.PrintDocument1, e)
+                PrintDocSet(条件, 結果, 画面.PrintDocument1, e)
                 確認(ページ, 紙, e)
             Next
         End Using
@@ -37,7 +37,7 @@ Public Class 計算書の印刷
     Public Sub 盛土の無い横長の擁壁も3ページ目に形状と参考文献を描く()
         Dim 画面 As Form1 = 画面を開く()
         典型例を入力(画面)
-        画面.璧高TxtBox.Text = "1"
+        画面.壁高TxtBox.Text = "1"
         計算して計算書を描く(画面, Sub(ページ, 紙, e)
                                If ページ <> 3 Then Exit Sub
                                ' 形状の図は余白の上から 60 mm、参考文献は 200 mm の所から描く。
@@ -50,7 +50,7 @@ Public Class 計算書の印刷
     Public Sub 低く前勾配の大きい擁壁も12ページ目の図を右の余白の内に描く()
         Dim 画面 As Form1 = 画面を開く()
         典型例を入力(画面)
-        画面.璧高TxtBox.Text = "1"
+        画面.壁高TxtBox.Text = "1"
         画面.前ＮNumUpDwn.Value = 1D
         計算して計算書を描く(画面, Sub(ページ, 紙, e)
                                ' 図は余白の上から 80 ～ 500 の間。その右の余白に線が出ないこと。
