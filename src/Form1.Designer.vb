@@ -2939,22 +2939,22 @@ Partial Class Form1
     Friend WithEvents 終了ToolStrpBtn As System.Windows.Forms.ToolStripButton
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents 底幅TxtBox As System.Windows.Forms.TextBox
-    Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents 壁高TxtBox As System.Windows.Forms.TextBox
-    Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape12 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape12 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents 盛NNumUpDwn As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents 前ＮNumUpDwn As System.Windows.Forms.NumericUpDown
@@ -2965,9 +2965,9 @@ Partial Class Form1
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents 盛高TxtBox As System.Windows.Forms.TextBox
     Friend WithEvents 天幅TxtBox As System.Windows.Forms.TextBox
-    Friend WithEvents LineShape17 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape16 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
-    Friend WithEvents LineShape15 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape17 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape16 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape15 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents 背ＮLbl As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents 土質名TxtBox As System.Windows.Forms.TextBox

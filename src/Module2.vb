@@ -42,9 +42,9 @@ Module Module2
         Dim δ As Single                 '壁面摩擦角
         Dim θ As Single                 '擁壁背面角度（Rad)
         Dim θ1 As Single
-        Dim Sita As Single              '内部摩擦角
+        Dim φ As Single              '内部摩擦角
         Dim ω As Single                 'すべり面角度
-        Dim φb As Single                '粘着高さ
+        Dim Z As Single                '粘着高さ
         Dim i As Short                  '角度増分ループ
         Dim Ｗ As Single                '楔重量
         Dim Ｐ As Single                '楔土圧
@@ -63,7 +63,7 @@ Module Module2
         ' Static (κh = 0) uses δ = 2φ/3 and ω3 = 0, and from φ = 1° ω4 stays 0, so trials start at φ. Seismic
         ' uses δ = φ/2 and ω3 = atan κh, and trials start ω4 whole degrees lower. κh = 0.2 gives
         ' ω3 ≈ 11.31° and ω4 = 11. For φ = 30°, δ is 20° static and 15° seismic.
-        Sita = 計算条件.裏込土.φ * (Pai / 180)      '内部摩擦角の算定（ラジアン）
+        φ = 計算条件.裏込土.φ * (Pai / 180)      '内部摩擦角の算定（ラジアン）
         '
         If 計算条件.地震荷重.κh = 0 Then            '静止時の場合
             δ = 2 * 計算条件.裏込土.φ / 3 * (Pai / 180)       '壁面摩擦角δの算定（ラジアン）
@@ -77,14 +77,14 @@ Module Module2
         ' between 1° and 2°, the wedge stays finite and the trials fit the 90 slots.
         ω4 = Math.Min(ω4, CSng(Math.Floor(計算条件.裏込土.φ)) - 1)
         '
-        φb = CSng(2 * 計算条件.裏込土.ｃ / 計算条件.裏込土.γ * Math.Tan(((45 * (Pai / 180)) + (Sita / 2))))
+        Z = CSng(2 * 計算条件.裏込土.ｃ / 計算条件.裏込土.γ * Math.Tan(((45 * (Pai / 180)) + (φ / 2))))
         '
-        計算結果.主働土圧.Z = φb
+        計算結果.主働土圧.Z = Z
         '
         i = 0
         ω = 0
         計算結果.主働土圧.MaxIdx = 0
-        ' φb is the crack depth 2c/γ·tan(45° + φ/2) and goes in as Z; c = 10, γ = 18 and φ = 30°
+        ' Z is the crack depth 2c/γ·tan(45° + φ/2); c = 10, γ = 18 and φ = 30°
         ' give 1.92. c = 0 gives 0, which takes the no-crack paths. The loop test sees the
         ' previous ω, so the first trial at or past 90° is still computed. Static φ = 30° gives ω
         ' from 30° to 90°: 61 trials in indices 0 to 60 of the 90 slots.
@@ -93,11 +93,11 @@ Module Module2
             ' In the static case the first term reduces to W·sin(ω − φ).
             ReDim 計算結果.主働土圧.楔土圧(i).b(2)
             '
-            ω = (Sita - ω4 * (Pai / 180)) + (i * (Pai / 180))       'すべり面角度
-            Ｗ = 楔重量計算(計算条件, ω, 載荷幅, l, θ, θ1, φb)
+            ω = (φ - ω4 * (Pai / 180)) + (i * (Pai / 180))       'すべり面角度
+            Ｗ = 楔重量計算(計算条件, ω, 載荷幅, l, θ, θ1, Z)
 
             '試行くさびによる土圧計算式
-            Ｐ = CSng((Ｗ / Math.Cos(ω3) * Math.Sin(ω - Sita + ω3) - 計算条件.裏込土.ｃ * l * Math.Cos(Sita)) / Math.Cos(ω - Sita - θ - δ))
+            Ｐ = CSng((Ｗ / Math.Cos(ω3) * Math.Sin(ω - φ + ω3) - 計算条件.裏込土.ｃ * l * Math.Cos(φ)) / Math.Cos(ω - φ - θ - δ))
             '
             計算結果.主働土圧.楔土圧(i).ω = ω
             計算結果.主働土圧.楔土圧(i).b(0) = 載荷幅.λ(0)
@@ -125,7 +125,7 @@ Module Module2
     End Function
     ''' <summary>
     ''' Returns the weight of one trial wedge for slip angle ω: soil area × γ plus the surcharge
-    ''' widths × qⅠ, qⅡ and qⅢ. 土圧計算 passes α, β and Z as θ, θ1 and φb. L is set to the slip length
+    ''' widths × qⅠ, qⅡ and qⅢ. 土圧計算 passes θ and θ1 as α and β. L is set to the slip length
     ''' below any crack, and 載荷幅 to the loaded widths.
     ''' </summary>
     Public Function 楔重量計算(ByRef 計算条件 As Class1.計算条件, ByVal ω As Single, ByRef 載荷幅 As Class1.載荷幅, ByRef L As Single, Optional ByVal α As Single = 0, Optional ByVal β As Single = 0, Optional ByVal Z As Single = 0) As Single

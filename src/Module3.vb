@@ -16,7 +16,7 @@ Module Module3
     Public Function 図形描画(ByRef 計算条件 As Class1.計算条件, ByRef MyGraphics As Graphics, ByRef NewFlg As Boolean) As Boolean
 
         Dim KeyPen As Pen = New Pen(Brushes.Black, 2) '図形線の指定
-        Dim ErrorPen As Pen = New Pen(Brushes.Black, 1) '寸法線の指定
+        Dim 寸法線Pen As Pen = New Pen(Brushes.Black, 1) '寸法線の指定
         Dim MyFont As New Font("ＭＳ　ゴシック", 11) '文字の指定        
         Dim StrFmt As New StringFormat() '文字列の書式を指定
         ' Point fields are Integer, so every Single coordinate assigned to them is converted to
@@ -67,7 +67,7 @@ Module Module3
             MyGraphics.Clear(Color.White) '図形を白で塗りつぶす
 
             KeyPen.Dispose()
-            ErrorPen.Dispose()
+            寸法線Pen.Dispose()
             MyFont.Dispose()
             StrFmt.Dispose()
             MyGraphics.Dispose() '位置指定終了
@@ -186,24 +186,24 @@ Module Module3
             '寸法補助線書く
             '------------------------------------
             '底幅ｔｔｔ
-            ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-            ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
             A.X = RectX
             A.Y = Height - MarginY + sv
             B.X = A.X
             B.Y = A.Y + h
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             A.X = RectX + 計算条件.擁壁形状.底幅 * Scale
             B.X = A.X
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             ' These are open arrowheads, 5 x 5. The load arrows later use filled 3 x 3 caps.
-            ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-            ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
             A.X = RectX
             A.Y = B.Y
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             C.X = RectX + 計算条件.擁壁形状.底幅 * Scale / 2
             C.Y = Height - MarginY + h
@@ -217,23 +217,23 @@ Module Module3
             '寸法補助線書く
             '------------------------------------
             '天端幅ｗ
-            ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-            ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
             A.X = RectX + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ * Scale
             A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv
             B.X = A.X
             B.Y = A.Y - h
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             A.X = A.X + 計算条件.擁壁形状.天幅 * Scale
             B.X = A.X
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
-            ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-            ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
             A.X = RectX + 計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ * Scale
             A.Y = B.Y
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             C.X = A.X + 計算条件.擁壁形状.天幅 * Scale / 2
             C.Y = A.Y
@@ -246,25 +246,25 @@ Module Module3
             '寸法補助線書く
             '------------------------------------
             '壁高Ｈp
-            ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-            ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+            寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
             A.X = RectX - sv
             A.Y = Height - MarginY
             B.X = A.X - h
             B.Y = A.Y
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             A.Y = A.Y - 計算条件.擁壁形状.壁高 * Scale
             B.Y = A.Y
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
-            ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-            ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+            寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
             A.X = RectX - sv - h
             B.X = A.X
             A.Y = Height - MarginY
             B.Y = A.Y - 計算条件.擁壁形状.壁高 * Scale
-            MyGraphics.DrawLine(ErrorPen, A, B)
+            MyGraphics.DrawLine(寸法線Pen, A, B)
 
             '回転で文字列を描く
             A.X = RectX
@@ -339,8 +339,8 @@ Module Module3
             Else
                 ' This block is skipped only for exactly zero 盛高 or 盛Ｎ. The outline above requires
                 ' both values to be greater than 0.
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
 
                 '-----------------------------
                 '平坦書く
@@ -351,16 +351,16 @@ Module Module3
                     A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv
                     B.X = A.X
                     B.Y = A.Y - h
-                    MyGraphics.DrawLine(ErrorPen, A, B)
+                    MyGraphics.DrawLine(寸法線Pen, A, B)
 
                     '寸法線②
-                    ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-                    ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+                    寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+                    寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
                     A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                     A.Y = B.Y
-                    MyGraphics.DrawLine(ErrorPen, A, B)
-                    ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                    ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                    MyGraphics.DrawLine(寸法線Pen, A, B)
+                    寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                    寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
 
                     '文字列
                     C.X = A.X + 計算条件.擁壁形状.平坦 * Scale / 2
@@ -382,25 +382,25 @@ Module Module3
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X - h
                 B.Y = A.Y
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 A.Y = A.Y - 計算条件.擁壁形状.盛高 * Scale
                 B.Y = A.Y
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
-                ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
-                ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+                寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
+                寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(5, 5, False)
                 A.X = RectX - sv - h
                 B.X = A.X
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 '回転で文字列を書く
                 A.X = RectX
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
 
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
 
                 ' A（始点座標）を原点にする
                 MyGraphics.TranslateTransform(A.X, A.Y)
@@ -438,8 +438,8 @@ Module Module3
             '-----------------------------
             'q(上載荷重)を書く
             '------------------------------------
-            ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
-            ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
+            寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
+            寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor 'end
 
             '盛土高さ０で上載荷重ｑのみのとき----------------------------------------
             If 計算条件.擁壁形状.盛高 <= 0 And 計算条件.上載荷重.qⅠ > 0 Then
@@ -448,21 +448,21 @@ Module Module3
                 A.Y = Height - MarginY - (計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 '寸法線②
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
                 A = B
                 B.X = A.X + (Width - MarginX - A.X) / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 ' 喰い違い矢印を書く-------------------------------------------
-                ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'end
+                寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'end
                 B.Y = B.Y + sv / 2
                 Do While (A.X <= (B.X - sv))
                     A.X = A.X + sv
-                    MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
+                    MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, A.X, B.Y)
                 Loop
 
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
@@ -480,12 +480,12 @@ Module Module3
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 '寸法線②
                 A.X = A.X + 計算条件.擁壁形状.平坦 * Scale
                 B.X = A.X
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 ' 喰い違い矢印を書く-------------------------------------------
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
@@ -493,15 +493,15 @@ Module Module3
                 ' ground.
                 Do While (A.X <= (B.X - sv))
                     A.X = A.X + sv
-                    MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
+                    MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, A.X, B.Y)
                 Loop
 
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
 
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅) * Scale
                 A.Y = B.Y
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 ' The label is plain "q" when it is the only load, and "qⅠ" when other loads also
                 ' exist.
@@ -535,15 +535,15 @@ Module Module3
             '-----------------------------
             '擁壁盛土上載荷重のｑⅡがあるとき-------------------------------
             If 計算条件.擁壁形状.盛高 > 0 And 計算条件.上載荷重.qⅡ > 0 Then
-                ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
+                寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor 'end
 
                 ' qⅡ arrows start at the foot of the embankment slope.
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 B.X = A.X + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ * Scale
                 ' 喰い違い矢印を書く-------------------------------------------
@@ -553,7 +553,7 @@ Module Module3
                     ' A.Y is an Integer, so each step is rounded.
                     A.Y = A.Y - sv * Math.Tan(ST)
                     B.Y = A.Y - sv / 2
-                    MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
+                    MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, A.X, B.Y)
                 Loop
 
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
@@ -561,16 +561,16 @@ Module Module3
                 B.X = A.X
                 B.Y = A.Y - sv / 2
                 ' The arrow at the top corner of the slope is drawn separately from the loop.
-                MyGraphics.DrawLine(ErrorPen, A.X, A.Y, B.X, B.Y)
+                MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, B.X, B.Y)
 
                 ' 矢印の上端を結ぶ線を書く
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦) * Scale
                 A.Y = Height - MarginY - 計算条件.擁壁形状.壁高 * Scale - sv / 2
                 ' This joins the arrow tops from the slope foot to the slope top, parallel to the
                 ' slope.
-                MyGraphics.DrawLine(ErrorPen, A.X, A.Y, B.X, B.Y)
+                MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, B.X, B.Y)
 
                 ' qⅡの文字列の座標（喰い違い矢印の真ん中で少し左に移動)の座標を指定する
                 C.X = A.X + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ * Scale / 2
@@ -607,30 +607,30 @@ Module Module3
 
             If 計算条件.擁壁形状.盛高 > 0 And 計算条件.上載荷重.qⅢ > 0 Then
                 ' The qⅠ and qⅡ parts clear the caps, so the start arrow is set again here.
-                ErrorPen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor 'end
+                寸法線Pen.CustomStartCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'start
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor 'end
                 '寸法線①
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
                 A.Y = Height - MarginY - (計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高) * Scale
                 B.X = A.X
                 B.Y = A.Y - sv / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
                 '寸法線②
-                ErrorPen.StartCap = Drawing2D.LineCap.NoAnchor
-                ErrorPen.EndCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+                寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
                 A = B
                 ' qⅢ spans from the slope top to the same end point as the embankment top line.
                 B.X = A.X + (Width - MarginX - A.X) / 2
-                MyGraphics.DrawLine(ErrorPen, A, B)
+                MyGraphics.DrawLine(寸法線Pen, A, B)
 
-                ErrorPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'end
+                寸法線Pen.CustomEndCap = New Drawing2D.AdjustableArrowCap(3, 3, True) 'end
 
                 ' 喰い違い矢印を書く-------------------------------------------
                 B.Y = B.Y + sv / 2
                 Do While (A.X <= (B.X - sv))
                     A.X = A.X + sv
-                    MyGraphics.DrawLine(ErrorPen, A.X, A.Y, A.X, B.Y)
+                    MyGraphics.DrawLine(寸法線Pen, A.X, A.Y, A.X, B.Y)
                 Loop
 
                 A.X = RectX + (計算条件.擁壁形状.壁高 * 計算条件.擁壁形状.前Ｎ + 計算条件.擁壁形状.天幅 + 計算条件.擁壁形状.平坦 + 計算条件.擁壁形状.盛高 * 計算条件.擁壁形状.盛Ｎ) * Scale
@@ -654,7 +654,7 @@ Module Module3
             '後始末
             '------------------------------------
             KeyPen.Dispose()
-            ErrorPen.Dispose()
+            寸法線Pen.Dispose()
             MyFont.Dispose() 'フォント指定の後始末
             MyFont.Dispose()
             StrFmt.Dispose() '書式指定の後始末

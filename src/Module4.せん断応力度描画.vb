@@ -11,7 +11,7 @@ Partial Module Module4
     Private Sub せん断応力度図描画(ByRef 計算条件 As 重力式擁壁.Class1.計算条件, ByRef 計算結果 As 重力式擁壁.Class1.計算結果, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim Black_1 As New Pen(Brushes.Black, 1)
         Dim Black_2 As New Pen(Brushes.Black, 2)
-        Dim BrushDim As New Pen(Brushes.Black, 1)
+        Dim 寸法線Pen As New Pen(Brushes.Black, 1)
         Dim p As New Point
         Dim p1 As New Point
         Dim p2 As New Point
@@ -86,19 +86,19 @@ Partial Module Module4
         p.Y = e.MarginBounds.Height - 531.49603F
         p1.X = p.X
         p1.Y = p.Y + 19.68504F
-        e.Graphics.DrawLine(BrushDim, p, p1)
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
         ' The second tick is one base width to the right. The ticks mark the d dimension, 1.8 m ×
         ' 100 = 180 units apart.
         p.X = p.X + 壁.底幅 * スケール
         p1.X = p.X
-        e.Graphics.DrawLine(BrushDim, p, p1)
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
 
         '   底幅寸法矢印
         p.X = e.PageSettings.Margins.Left + 78.74016F
         p.Y = p1.Y
-        BrushDim.CustomStartCap = New AdjustableArrowCap(5, 5, False)
-        BrushDim.CustomEndCap = New AdjustableArrowCap(5, 5, False)
-        e.Graphics.DrawLine(BrushDim, p, p1)
+        寸法線Pen.CustomStartCap = New AdjustableArrowCap(5, 5, False)
+        寸法線Pen.CustomEndCap = New AdjustableArrowCap(5, 5, False)
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Far
         p2.X = (p.X + p1.X) / 2
@@ -111,20 +111,20 @@ Partial Module Module4
         p1.Y = p.Y - 78.74016F
 
         ' Plain ends replace the arrow caps so the vertical reference line has no arrowheads.
-        BrushDim.StartCap = Drawing2D.LineCap.NoAnchor
-        BrushDim.EndCap = Drawing2D.LineCap.NoAnchor
-        e.Graphics.DrawLine(BrushDim, p, p1)
+        寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+        寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
 
         'β円弧矢印
         oRect.Width = 78.74016 * 2
         oRect.Height = 78.74016 * 2
         oRect.X = p.X - oRect.Width / 2
         oRect.Y = p.Y - oRect.Height / 2
-        BrushDim.CustomStartCap = New AdjustableArrowCap(5, 5, False)
-        BrushDim.CustomEndCap = New AdjustableArrowCap(5, 5, False)
+        寸法線Pen.CustomStartCap = New AdjustableArrowCap(5, 5, False)
+        寸法線Pen.CustomEndCap = New AdjustableArrowCap(5, 5, False)
         ' GDI+ angles run clockwise from +x, so 270° points straight up. Sweeping 90 − β (≈16.7°)
         ' ends on the front face, which lies at 286.7°.
-        e.Graphics.DrawArc(BrushDim, oRect, 270, 90 - ベータ * (180 / pi))
+        e.Graphics.DrawArc(寸法線Pen, oRect, 270, 90 - ベータ * (180 / pi))
 
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Far
@@ -134,22 +134,22 @@ Partial Module Module4
 
         p.X = p.X + 壁.底幅 * スケール
         p1.X = p.X
-        BrushDim.StartCap = Drawing2D.LineCap.NoAnchor
-        BrushDim.EndCap = Drawing2D.LineCap.NoAnchor
-        e.Graphics.DrawLine(BrushDim, p, p1)
+        寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+        寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
 
         'γ円弧矢印
         oRect.Width = 78.74016 * 2
         oRect.Height = 78.74016 * 2
         oRect.X = p.X - oRect.Width / 2
         oRect.Y = p.Y - oRect.Height / 2
-        BrushDim.CustomStartCap = New AdjustableArrowCap(5, 5, False)
-        BrushDim.CustomEndCap = New AdjustableArrowCap(5, 5, False)
+        寸法線Pen.CustomStartCap = New AdjustableArrowCap(5, 5, False)
+        寸法線Pen.CustomEndCap = New AdjustableArrowCap(5, 5, False)
         ' The back face leaves the heel up and to the left at 180 + γ (≈253.3°). Sweeping 90 − γ
         ' ends on the vertical at 270°.
-        e.Graphics.DrawArc(BrushDim, oRect, 180 + (ガンマ) * (180 / pi), 90 - ガンマ * (180 / pi))
-        BrushDim.StartCap = Drawing2D.LineCap.NoAnchor
-        BrushDim.EndCap = Drawing2D.LineCap.NoAnchor
+        e.Graphics.DrawArc(寸法線Pen, oRect, 180 + (ガンマ) * (180 / pi), 90 - ガンマ * (180 / pi))
+        寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
+        寸法線Pen.EndCap = Drawing2D.LineCap.NoAnchor
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Far
         p2.X = p1.X - f1.Size
@@ -161,14 +161,14 @@ Partial Module Module4
         ' Leader length is an estimate of 2 × font size per character: 7 × 11 × 2 = 154 units.
         p1.X = p.X + str.Length * f1.Size * 2
         p1.Y = p.Y
-        BrushDim.DashStyle = Drawing2D.DashStyle.DashDot
+        寸法線Pen.DashStyle = Drawing2D.DashStyle.DashDot
         ' Only the start cap is set, so a filled arrowhead points at the heel and the far end
         ' stays plain.
-        BrushDim.CustomStartCap = New AdjustableArrowCap(7, 7, True)
-        e.Graphics.DrawLine(BrushDim, p, p1)
-        BrushDim.DashStyle = Drawing2D.DashStyle.Solid
+        寸法線Pen.CustomStartCap = New AdjustableArrowCap(7, 7, True)
+        e.Graphics.DrawLine(寸法線Pen, p, p1)
+        寸法線Pen.DashStyle = Drawing2D.DashStyle.Solid
         ' The arrow is cleared after use so later lines drawn with this pen are not capped.
-        BrushDim.StartCap = Drawing2D.LineCap.NoAnchor
+        寸法線Pen.StartCap = Drawing2D.LineCap.NoAnchor
         p2.X = p1.X
         p2.Y = p.Y
         sf.Alignment = StringAlignment.Far
@@ -177,7 +177,7 @@ Partial Module Module4
 
         Black_1.Dispose()
         Black_2.Dispose()
-        BrushDim.Dispose()
+        寸法線Pen.Dispose()
         f.Dispose()
         f1.Dispose()
         sf.Dispose()

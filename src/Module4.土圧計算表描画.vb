@@ -28,9 +28,9 @@ Partial Module Module4
         Dim pi As Single = Math.Atan(1) * 4
         ' Converts the slope ratio to degrees, shown as α in the formulas. For example, 背Ｎ = 0.3
         ' gives about 16.699.
-        Dim 背Ｆ As Single = Math.Atan(計算条件.擁壁形状.背Ｎ / 1) * (180 / pi)
+        Dim α As Single = Math.Atan(計算条件.擁壁形状.背Ｎ / 1) * (180 / pi)
         ' Shown as δ in the formulas. For example, φ = 30 gives 20.000.
-        Dim 裏込土κ As Single = 2 / 3 * 計算条件.裏込土.φ
+        Dim δ As Single = 2 / 3 * 計算条件.裏込土.φ
 
 
         '次の行から印刷
@@ -198,8 +198,8 @@ Partial Module Module4
         p1.X = e.PageSettings.Margins.Left + 314.96063F
         OutPutString = Format(計算結果.主働土圧.楔土圧(計算結果.主働土圧.MaxIdx).P, "#,##0.000")
         ' Only the inputs are substituted here. The result on the next row comes from 主働土圧.Pav, so
-        ' changing 背Ｆ or 裏込土κ does not change it.
-        OutPutString = OutPutString & "×" & "sin(" & Format(背Ｆ, "0.000") & "＋" & Format(裏込土κ, "0.000") & ")"
+        ' changing α or δ does not change it.
+        OutPutString = OutPutString & "×" & "sin(" & Format(α, "0.000") & "＋" & Format(δ, "0.000") & ")"
         e.Graphics.DrawString(OutPutString, Font_11, Brushes.Black, p1, sf)
 
         sf.Alignment = StringAlignment.Far
@@ -233,7 +233,7 @@ Partial Module Module4
         sf.Alignment = StringAlignment.Near
         p1.X = e.PageSettings.Margins.Left + 314.96063F
         OutPutString = Format(計算結果.主働土圧.楔土圧(計算結果.主働土圧.MaxIdx).P, "#,##0.000")
-        OutPutString = OutPutString & "×" & "ｃｏｓ(" & Format(背Ｆ, "0.000") & "＋" & Format(裏込土κ, "0.000") & ")"
+        OutPutString = OutPutString & "×" & "ｃｏｓ(" & Format(α, "0.000") & "＋" & Format(δ, "0.000") & ")"
         e.Graphics.DrawString(OutPutString, Font_11, Brushes.Black, p1, sf)
 
 

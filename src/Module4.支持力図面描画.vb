@@ -23,7 +23,7 @@ Partial Module Module4
         Dim TextTateIchi As Single = 3
         Dim Memo1 As String
         Dim ｋ As Class1.形状
-        Dim Ｒ As Single
+        Dim pi As Single
         Dim Ｍｏｎ As Single = 30
         Dim Mz As Single
         ' One ｋ unit is drawn as 80 hundredths of an inch, so the 2.5 wall height becomes 200,
@@ -41,15 +41,15 @@ Partial Module Module4
         ｋ.背Ｎ = 0.3
         ｋ.盛高 = 0
         ｋ.盛Ｎ = 0
-        Ｒ = Atan(1) * 4
+        pi = Atan(1) * 4
         Dim Attan As Single
         Attan = Atan(ｋ.背Ｎ / 1)
         Dim Attan2 As Single
         Attan2 = Atan(1 / ｋ.盛Ｎ)
         Dim A As Single
-        A = (2 / 3) * Ｍｏｎ * (Ｒ / 180)
+        A = (2 / 3) * Ｍｏｎ * (pi / 180)
         Dim Radian As Single
-        Radian = Ｒ / 180
+        Radian = pi / 180
         'タイトル
         sf.Alignment = StringAlignment.Near
         Sp1.X = e.PageSettings.Margins.Left + 39.37008F '必要な分（確認済み）
@@ -120,8 +120,8 @@ Partial Module Module4
         GrayPen.DashStyle = Drawing2D.DashStyle.DashDot
         e.Graphics.DrawLine(GrayPen, Sp1, Ep1)
 
-        ' Ｒ is π (4 × atan 1), so this is 60° in radians.
-        Mz = 60 * Ｒ / 180
+        ' pi is π (4 × atan 1), so this is 60° in radians.
+        Mz = 60 * pi / 180
         ' The start point is 10 mm above the base and 10 / tan 60° ≈ 5.8 mm to the right, so the
         ' resultant arrow meets the base at B/3 at 60° from horizontal.
         Sp1.X = e.PageSettings.Margins.Left + 59.055115F + ｋ.底幅 / 3 * MapScale + 10 / Tan(Mz) / 0.254F
@@ -132,7 +132,7 @@ Partial Module Module4
         GrayPen.CustomEndCap = New Drawing2D.AdjustableArrowCap(7, 7, False)
         e.Graphics.DrawLine(GrayPen, Sp1, Ep1)
 
-        Mz = 60 * Ｒ / 180
+        Mz = 60 * pi / 180
         Sp1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2 + ｋ.底幅 / 3 * MapScale + 10 / Tan(Mz) / 0.254F
         Sp1.Y = e.MarginBounds.Height - 629.92126F
         Ep1.X = e.PageSettings.Margins.Left + e.MarginBounds.Width / 2 + ｋ.底幅 / 3 * MapScale

@@ -27,7 +27,7 @@ Partial Module Module4
         Dim Rt = New Rectangle
 
         '文字の準備
-        Dim fn18 = New Font("ＭＳ　ゴシック", 16)
+        Dim fn16 = New Font("ＭＳ　ゴシック", 16)
         Dim fn14 = New Font("ＭＳ　ゴシック", 14)
         Dim fn11 = New Font("ＭＳ　ゴシック", 11)
         Dim fn10 = New Font("ＭＳ　ゴシック", 10)
@@ -61,7 +61,7 @@ Partial Module Module4
 
         Ph.X = e.PageSettings.Margins.Left
         Ph.Y = e.PageSettings.Margins.Top
-        e.Graphics.DrawString("§４．部材の安全性の照査", fn18, Brushes.Black, Ph, sf)
+        e.Graphics.DrawString("§４．部材の安全性の照査", fn16, Brushes.Black, Ph, sf)
 
         Ph.X = e.PageSettings.Margins.Left + 10 / 0.254!
         Ph.Y = e.PageSettings.Margins.Top + fn14.GetHeight + 25
@@ -618,7 +618,7 @@ Partial Module Module4
         pn_gs.Dispose()
         pn_gt.Dispose()
         pn_gw.Dispose()
-        fn18.Dispose()
+        fn16.Dispose()
         fn14.Dispose()
         fn11.Dispose()
         fn10.Dispose()
