@@ -8,7 +8,6 @@ Public Module Module1
     ''' message and returns False.
     ''' </summary>
     Public Function BinaryRead(ByRef 計算条件 As Class1.計算条件, ByVal fileName As String, ByVal filterIndex As Short) As Boolean
-        Dim FN As Integer = FreeFile()
         BinaryRead = True
 
         Dim NewFileStream As System.IO.FileStream = Nothing

@@ -57,7 +57,7 @@ Module Module2
         ReDim 計算結果.主働土圧.楔土圧(89)
         ReDim 載荷幅.λ(2)
         ' tanθ = 背N and tanθ1 = 1/盛N. They reach 楔重量計算 as α and β.
-        Pai = CSng(Math.Atan(1) * 4)                'πの算定（ラジアン）ラジアン係数
+        Pai = CSng(Math.PI)                'πの算定（ラジアン）ラジアン係数
         θ = CSng(Math.Atan(計算条件.擁壁形状.背Ｎ / 1))                 'Θ角度の算定（ラジアン）
         θ1 = CSng(Math.Atan(1 / 計算条件.擁壁形状.盛Ｎ))
         ' Static (κh = 0) uses δ = 2φ/3 and ω3 = 0, and from φ = 1° ω4 stays 0, so trials start at φ. Seismic
@@ -154,7 +154,7 @@ Module Module2
             ' A shoulder not beyond the origin horizontally (b1 ≤ 0) gives no positive run, so ωd
             ' is taken as 90° instead of dividing by b1.
             If b1 <= 0 Then
-                ωd = Math.Atan(1) * 2
+                ωd = Math.PI / 2
             Else
                 ωd = CSng(Math.Atan((計算条件.擁壁形状.壁高 + 計算条件.擁壁形状.盛高 - Z) / b1))
             End If
@@ -164,7 +164,7 @@ Module Module2
             If b1 > 0 Then
                 ωe = CSng(Math.Atan((計算条件.擁壁形状.壁高 - Z) / b1))
             Else
-                ωe = Math.Atan(1) * 2
+                ωe = Math.PI / 2
             End If
         End If
         '
@@ -387,7 +387,7 @@ Module Module2
         Dim Sistart, Siend As Short
 
 
-        Pai = (Math.Atan(1) * 4)                '円周率
+        Pai = Math.PI                '円周率
 
         ωamax = CInt(計算結果.主働土圧.楔土圧(計算結果.主働土圧.MaxIdx).ω * (180 / Pai))          '最大土圧のω1°(整数)
         ' Row i stands for φ − ω4 + i degrees. The list starts 10 rows before the maximum only
@@ -564,7 +564,7 @@ Module Module2
                 Form1.滑動判定式Lbl.ForeColor = Color.Blue
                 Form1.滑動判定式Lbl.Text = "≧"
                 Form1.滑動許容値Lbl.ForeColor = Color.Blue
-                Form1.滑動許容値Lbl.Text = Format(CSng(1.5), "#,##0.000")
+                Form1.滑動許容値Lbl.Text = Format(1.5F, "#,##0.000")
                 Form1.滑動判定Lbl.ForeColor = Color.Blue
                 Form1.滑動判定Lbl.Text = "ＯＫ"
             Else
@@ -573,7 +573,7 @@ Module Module2
                 Form1.滑動判定式Lbl.ForeColor = Color.Red
                 Form1.滑動判定式Lbl.Text = "＜"
                 Form1.滑動許容値Lbl.ForeColor = Color.Red
-                Form1.滑動許容値Lbl.Text = Format(CSng(1.5), "#,##0.000")
+                Form1.滑動許容値Lbl.Text = Format(1.5F, "#,##0.000")
                 Form1.滑動判定Lbl.ForeColor = Color.Red
                 Form1.滑動判定Lbl.Text = "ＮＧ"
             End If
@@ -585,7 +585,7 @@ Module Module2
                 Form1.滑動判定式Lbl.ForeColor = Color.Blue
                 Form1.滑動判定式Lbl.Text = "≧"
                 Form1.滑動許容値Lbl.ForeColor = Color.Blue
-                Form1.滑動許容値Lbl.Text = Format(CSng(1.2), "#,##0.000")
+                Form1.滑動許容値Lbl.Text = Format(1.2F, "#,##0.000")
                 Form1.滑動判定Lbl.ForeColor = Color.Blue
                 Form1.滑動判定Lbl.Text = "ＯＫ"
             Else
@@ -594,7 +594,7 @@ Module Module2
                 Form1.滑動判定式Lbl.ForeColor = Color.Red
                 Form1.滑動判定式Lbl.Text = "＜"
                 Form1.滑動許容値Lbl.ForeColor = Color.Red
-                Form1.滑動許容値Lbl.Text = Format(CSng(1.2), "#,##0.000")
+                Form1.滑動許容値Lbl.Text = Format(1.2F, "#,##0.000")
                 Form1.滑動判定Lbl.ForeColor = Color.Red
                 Form1.滑動判定Lbl.Text = "ＮＧ"
             End If
@@ -799,7 +799,7 @@ Module Module2
         計算結果.壁応力度.N = CInt(計算結果.応力荷重集計.ΣV * 1000.0)
         計算結果.壁応力度.S = CInt(計算結果.応力荷重集計.ΣH * 1000.0)
         計算結果.壁応力度.M = CInt(計算結果.壁応力度.N * 計算結果.応力荷重集計.e)
-        Dim b As Single = CSng(1000)                '幅(mm)
+        Dim b As Single = 1000                '幅(mm)
         Dim h As Single = CSng((計算条件.擁壁形状.底幅 * 1000.0))                '高さ
         ' Stresses on a 1000 mm strip of depth B·1000 are N/(b·h) ± M/Z, with Z = b·h²/6. B = 1.5,
         ' N = 80 000 and e = 100 give Z = 3.75×10^8 and M = 8×10^6, so σc1 ≈ 0.0747 and σc2 ≈

@@ -47,7 +47,7 @@ Module Module3
 
         ' This is pi stored as a Single. It is used to turn radians into degrees for
         ' RotateTransform.
-        Dim MyPI As Single = Math.Atan(1) * 4
+        Dim MyPI As Single = Math.PI
 
         '土圧の計算上使用する角度を求める
         ST = Math.Atan(1 / 計算条件.擁壁形状.盛Ｎ)
@@ -656,7 +656,6 @@ Module Module3
             KeyPen.Dispose()
             寸法線Pen.Dispose()
             MyFont.Dispose() 'フォント指定の後始末
-            MyFont.Dispose()
             StrFmt.Dispose() '書式指定の後始末
             ' Only the drawing surface is released. The bitmap stays as the picture box Image.
             MyGraphics.Dispose() '位置指定終了

@@ -9,7 +9,6 @@ Partial Module Module4
 
     '２）せん断応力度の検討
     Private Sub せん断応力度図描画(ByRef 計算条件 As 重力式擁壁.Class1.計算条件, ByRef 計算結果 As 重力式擁壁.Class1.計算結果, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim Black_1 As New Pen(Brushes.Black, 1)
         Dim Black_2 As New Pen(Brushes.Black, 2)
         Dim 寸法線Pen As New Pen(Brushes.Black, 1)
         Dim p As New Point
@@ -20,7 +19,6 @@ Partial Module Module4
         Dim f1 As New Font("ＭＳ　ゴシック", 11)
         Dim oRect As New Rectangle
         Dim 壁 As Class1.形状
-        Dim r As Single
         ' Page units are hundredths of an inch, so 100 units per metre draws the sketch at 1 m to
         ' 1 inch. For example, the 2.5 m wall height becomes 250 units.
         Dim スケール As Single = 100
@@ -32,7 +30,7 @@ Partial Module Module4
         壁.背Ｎ = 0.3  'N 背面
         壁.盛高 = 0  '盛土の水平高さ
         壁.盛Ｎ = 0  '盛土の勾配
-        Dim pi As Single = Math.Atan(1) * 4
+        Dim pi As Single = Math.PI
         ' Angle of the front face from the horizontal. N = 0.3 gives atan(3.333) ≈ 73.3°, which in
         ' radians is what the arc below needs.
         Dim ベータ As Single = Math.Atan(1 / 壁.前Ｎ)
@@ -175,7 +173,6 @@ Partial Module Module4
         sf.LineAlignment = StringAlignment.Far
         e.Graphics.DrawString(str, f1, Brushes.Black, p2, sf)
 
-        Black_1.Dispose()
         Black_2.Dispose()
         寸法線Pen.Dispose()
         f.Dispose()
@@ -196,7 +193,7 @@ Partial Module Module4
         Dim bi As Integer = 1000
         Dim h As Integer
 
-        Dim pi As Single = Math.Atan(1) * 4
+        Dim pi As Single = Math.PI
         ' 1 / N turns the face slope into atan's argument. The result is converted to degrees and
         ' rounded to 3 places for printing, for example N = 0.3 gives 73.301.
         Dim ベータ1 As Single = Math.Round(Math.Atan(1 / 計算条件.擁壁形状.前Ｎ) * (180 / pi), 3) 'ベータ　軸方向　端数整理

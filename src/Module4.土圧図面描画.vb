@@ -44,7 +44,7 @@ Partial Module Module4
         myJyohekiData.DataSet(0.3, 1.8, 2.5, 0.3, 0.3, 1.0, 0.5, 1.5)
 
         ' pi holds π and is used only for degree/radian conversion.
-        pi = System.Math.Atan(1) * 4    'ラジアン
+        pi = Math.PI    'ラジアン
         ' 背Ｎ and 盛Ｎ are horizontal run per unit rise. α is measured from the vertical, and β from
         ' the horizontal as 1/N.
         α = Math.Atan(myJyohekiData.背Ｎ / 1)

@@ -15,18 +15,15 @@ Partial Module Module4
         Dim 終点 As New Point
 
         Dim G_Pen As New Pen(Brushes.Black, 1) '定規用ペン
-        Dim Font見出1 As New Font("ＭＳ　ゴシック", 20)
-        Dim Font見出2 As New Font("ＭＳ　ゴシック", 16)
-        Dim Font見出3 As New Font("ＭＳ　ゴシック", 14)
 
         Dim Font本文 As New Font("ＭＳ　ゴシック", 11)
         Dim Format本文 As New StringFormat
         Dim 印字内容 As String
 
         Dim pai As Single
-        ' π from 4·atan(1), held as Single. The degree conversion below therefore carries Single
+        ' π held as Single. The degree conversion below therefore carries Single
         ' precision, but it is only printed to three decimals.
-        pai = Math.Atan(1) * 4
+        pai = Math.PI
 
         ' Far alignment makes the point the right edge of the text, so every label ends at the
         ' same X whatever its width.
@@ -391,9 +388,6 @@ Partial Module Module4
         ' Only the pen, fonts and format created here are disposed. Brushes.Black is a shared
         ' system brush and is left alone.
         G_Pen.Dispose()
-        Font見出1.Dispose()
-        Font見出2.Dispose()
-        Font見出3.Dispose()
         Font本文.Dispose()
         Format本文.Dispose()
     End Sub

@@ -17,15 +17,12 @@ Partial Module Module4
         '表の線を描画するペン
         Dim pen As New Pen(Brushes.Black, 1)
         '描画に使用するフォントの作成
-        Dim Font_A3_A As New Font("ＭＳ　ゴシック", 20)
-        Dim Font_A3_B As New Font("ＭＳ　ゴシック", 16)
-        Dim Font_14 As New Font("ＭＳ　ゴシック", 14)
         Dim Font_11 As New Font("ＭＳ　ゴシック", 11)
         Dim Font_10 As New Font("ＭＳ　ゴシック", 10)
         '表示文字の位置を設定する
         Dim sf As New StringFormat()
 
-        Dim pi As Single = Math.Atan(1) * 4
+        Dim pi As Single = Math.PI
         ' Converts the slope ratio to degrees, shown as α in the formulas. For example, 背Ｎ = 0.3
         ' gives about 16.699.
         Dim α As Single = Math.Atan(計算条件.擁壁形状.背Ｎ / 1) * (180 / pi)
@@ -250,9 +247,6 @@ Partial Module Module4
         e.Graphics.DrawString("kN/m", Font_11, Brushes.Black, p1, sf)
 
         pen.Dispose()
-        Font_A3_A.Dispose()
-        Font_A3_B.Dispose()
-        Font_14.Dispose()
         Font_11.Dispose()
         Font_10.Dispose()
         sf.Dispose()
@@ -270,11 +264,7 @@ Partial Module Module4
         '表の線を描画するペン
         Dim pen As New Pen(Brushes.Black, 1)
         '描画に使用するフォントの作成
-        Dim Font_A3_A As New Font("ＭＳ　ゴシック", 20)
-        Dim Font_A3_B As New Font("ＭＳ　ゴシック", 16)
-        Dim Font_14 As New Font("ＭＳ　ゴシック", 14)
         Dim Font_11 As New Font("ＭＳ　ゴシック", 11)
-        Dim Font_10 As New Font("ＭＳ　ゴシック", 10)
         '表示文字の位置を設定する
         Dim sf As New StringFormat()
 
@@ -384,11 +374,7 @@ Partial Module Module4
 
 
         pen.Dispose()
-        Font_A3_A.Dispose()
-        Font_A3_B.Dispose()
-        Font_14.Dispose()
         Font_11.Dispose()
-        Font_10.Dispose()
         sf.Dispose()
     End Sub
 End Module

@@ -19,7 +19,6 @@ Partial Module Module4
         Dim pen As New Pen(Brushes.Black, 1)
 
         'フォント
-        Dim font20 As New Font("ＭＳ　ゴシック", 20)
         Dim font16 As New Font("ＭＳ　ゴシック", 16)
         Dim font14 As New Font("ＭＳ　ゴシック", 14)
         Dim font11 As New Font("ＭＳ　ゴシック", 11)
@@ -34,11 +33,11 @@ Partial Module Module4
         '項目
         pos.X = e.PageSettings.Margins.Left
         pos.Y = e.PageSettings.Margins.Top
-        e.Graphics.DrawString("§３．擁壁の安定性の照査", font16, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("§３．擁壁の安定性の照査", font16, Brushes.Black, pos, sf)
         '項目
         pos.X = e.PageSettings.Margins.Left + 10 / 0.254F
         pos.Y = e.PageSettings.Margins.Top + font14.GetHeight + 25
-        e.Graphics.DrawString("１）荷重の集計", font14, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("１）荷重の集計", font14, Brushes.Black, pos, sf)
 
         sf.Alignment = StringAlignment.Near     'StringAlignment.Near:左寄せ、StringAlignment.Far:右寄せ、StringAlignment.Center:中央寄せ
         sf.LineAlignment = StringAlignment.Near 'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
@@ -46,7 +45,7 @@ Partial Module Module4
         '項目
         pos.X = e.PageSettings.Margins.Left + 15 / 0.254F
         pos.Y = pos.Y + font11.GetHeight + 25
-        e.Graphics.DrawString("荷重集計表", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("荷重集計表", font11, Brushes.Black, pos, sf)
 
         '---------------------------------------------------------------------
         '表の作成
@@ -102,7 +101,7 @@ Partial Module Module4
         ' p1.Y is back at the table top here, so one line height down is the middle of the
         ' two-height header.
         pos.Y = p1.Y + font11.GetHeight
-        e.Graphics.DrawString("種 別", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("種 別", font10, Brushes.Black, pos, sf)
 
         ' Each step of 20 mm moves to the centre of the next column. The first centre, 25 mm, is
         ' 15 mm plus half a column.
@@ -114,59 +113,59 @@ Partial Module Module4
 
 
         '項目
-        e.Graphics.DrawString("V", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("V", font10, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
 
         '項目
-        e.Graphics.DrawString("(kN/m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(kN/m)", font10, Brushes.Black, pos, sf)
 
         pos.X = pos.X + 20 / 0.254F
         sf.LineAlignment = StringAlignment.Far          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
         '項目
-        e.Graphics.DrawString("H", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("H", font10, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
 
         '項目
-        e.Graphics.DrawString("(kN/m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(kN/m)", font10, Brushes.Black, pos, sf)
 
         pos.X = pos.X + 20 / 0.254F
         '項目
         sf.LineAlignment = StringAlignment.Far          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("x", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("x", font10, Brushes.Black, pos, sf)
         '項目
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("(m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(m)", font10, Brushes.Black, pos, sf)
 
         pos.X = pos.X + 20 / 0.254F
         sf.LineAlignment = StringAlignment.Far          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
         '項目
-        e.Graphics.DrawString("y", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("y", font10, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("(m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(m)", font10, Brushes.Black, pos, sf)
 
         pos.X = pos.X + 20 / 0.254F
         sf.LineAlignment = StringAlignment.Far          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("V・x", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("V・x", font10, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("(kN・m/m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(kN・m/m)", font10, Brushes.Black, pos, sf)
 
 
         pos.X = pos.X + 20 / 0.254F
         sf.LineAlignment = StringAlignment.Far          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("H・y", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("H・y", font10, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near          'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
         '項目
-        e.Graphics.DrawString("(kN・m/m)", font10, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("(kN・m/m)", font10, Brushes.Black, pos, sf)
         '------------------------------------------------------------------------------------------------------------------
         '値の書き込み
         sf.Alignment = StringAlignment.Far
@@ -204,7 +203,7 @@ Partial Module Module4
                         ' "1,234.500".
                         str = Format(My.Forms.Form1.荷重集計Table.Rows(i).Item(j), "#,##0.000")
                         '文字のDraw
-                        e.Graphics.DrawString(str, font10, Brushes.Black, CType(pos, PointF), sf)
+                        e.Graphics.DrawString(str, font10, Brushes.Black, pos, sf)
                     End If
                 End If
                 j += 1
@@ -220,7 +219,7 @@ Partial Module Module4
         ' p2.Y still holds the bottom of the vertical rules, so the formulas start three line
         ' heights below the table.
         pos.Y = p2.Y + font11.GetHeight * 3
-        e.Graphics.DrawString("合力の作用位置 ：ｄ ＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("合力の作用位置 ：ｄ ＝", font11, Brushes.Black, pos, sf)
         '---------------------------------------------------------------------
         '式の作成
         p1.X = e.PageSettings.Margins.Left + 60 / 0.254F
@@ -241,19 +240,19 @@ Partial Module Module4
         pos.Y = p1.Y
 
         str = "Σ（Ｖ・ｘ）－Σ（Ｈ・ｙ）"
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         sf.LineAlignment = StringAlignment.Near 'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
         '項目
         str = "ΣＶ"
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         sf.LineAlignment = StringAlignment.Center
 
         pos.X = e.PageSettings.Margins.Left + 55 / 0.254F
         pos.Y = p1.Y + font11.GetHeight * 3
-        e.Graphics.DrawString("＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("＝", font11, Brushes.Black, pos, sf)
 
         ' Each further "＝" line and its bar sit three line heights below the previous one. p1.X
         ' stays at margin + 60 mm.
@@ -273,18 +272,18 @@ Partial Module Module4
         ' The figures come from 計算結果 and are only printed, not recomputed, for example
         ' "(12.345－6.789)" over ΣV.
         str = "(" & Format(計算結果.荷重集計.ΣVx, "#,##0.000") & "－" & Format(計算結果.荷重集計.ΣHy, "#,##0.000") & ")"
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         sf.LineAlignment = StringAlignment.Near
 
         str = Format(計算結果.荷重集計.ΣV, "#,##0.000")
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         sf.LineAlignment = StringAlignment.Center
 
         pos.X = e.PageSettings.Margins.Left + 55 / 0.254F
         pos.Y = p1.Y + font11.GetHeight * 3
-        e.Graphics.DrawString("＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("＝", font11, Brushes.Black, pos, sf)
 
 
         '---------------------------------------------------------------------
@@ -293,7 +292,7 @@ Partial Module Module4
 
         pos.X = e.PageSettings.Margins.Left + 60 / 0.254F
         str = Format(計算結果.荷重集計.d, "#,##0.000") & "m"
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Near
@@ -303,7 +302,7 @@ Partial Module Module4
         ' middle.
         pos.Y = pos.Y + font11.GetHeight + 25
 
-        e.Graphics.DrawString("荷重の偏心量 　 ：ｅ ＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("荷重の偏心量 　 ：ｅ ＝", font11, Brushes.Black, pos, sf)
 
         p1.X = e.PageSettings.Margins.Left + 60 / 0.254F
         p1.Y = pos.Y + font11.GetHeight / 2 + 3
@@ -318,11 +317,11 @@ Partial Module Module4
         pos.X = p1.X + (p2.X - p1.X) / 2
         pos.Y = p1.Y
 
-        e.Graphics.DrawString("Ｂ", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("Ｂ", font11, Brushes.Black, pos, sf)
 
         sf.LineAlignment = StringAlignment.Near         'StringAlignment.Near:上寄せ、StringAlignment.Far:下寄せ、StringAlignment.Center:中央寄せ
 
-        e.Graphics.DrawString("２", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("２", font11, Brushes.Black, pos, sf)
 
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Center
@@ -330,7 +329,7 @@ Partial Module Module4
         ' "－ｄ" follows 2 units right of the bar, centred on the bar's height.
         pos.X = p2.X + 2
         pos.Y = p2.Y
-        e.Graphics.DrawString("－ｄ", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("－ｄ", font11, Brushes.Black, pos, sf)
 
         '値の描画
         sf.Alignment = StringAlignment.Center
@@ -338,7 +337,7 @@ Partial Module Module4
         pos.X = e.PageSettings.Margins.Left + 55 / 0.254F
         pos.Y = p1.Y + font11.GetHeight * 3
 
-        e.Graphics.DrawString("＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("＝", font11, Brushes.Black, pos, sf)
 
         p1.Y = p1.Y + font11.GetHeight * 3
 
@@ -356,10 +355,10 @@ Partial Module Module4
         ' e = B/2 − d. With B = 1.800 and d = 0.600 this prints 1.800 over 2, then −0.600, and e
         ' is 0.300.
         str = Format(計算条件.擁壁形状.底幅, "#,##0.000")
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
         sf.LineAlignment = StringAlignment.Near
 
-        e.Graphics.DrawString("2", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("2", font11, Brushes.Black, pos, sf)
 
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Center
@@ -368,7 +367,7 @@ Partial Module Module4
         pos.Y = p2.Y
         str = "－" & Format(計算結果.荷重集計.d, "#,##0.000")
 
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
         '値の描画
         sf.Alignment = StringAlignment.Center
@@ -376,13 +375,13 @@ Partial Module Module4
         pos.X = e.PageSettings.Margins.Left + 55 / 0.254F
         pos.Y = p1.Y + font11.GetHeight * 3
 
-        e.Graphics.DrawString("＝", font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString("＝", font11, Brushes.Black, pos, sf)
 
         sf.Alignment = StringAlignment.Near
 
         pos.X = e.PageSettings.Margins.Left + 60 / 0.254F
         str = Format(計算結果.荷重集計.e, "#,##0.000") & "m"
-        e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+        e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
         '---------------------------------------------------------------------
         If 計算条件.指針 = 1 Then
             sf.Alignment = StringAlignment.Near     'StringAlignment.Near:左寄せ、StringAlignment.Far:右寄せ、StringAlignment.Center:中央寄せ
@@ -392,26 +391,25 @@ Partial Module Module4
             pos.Y = pos.Y + font11.GetHeight + 25
             '項目
             str = "擁壁底面の有効載荷幅：Ｂｅ"
-            e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+            e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
             '項目
             pos.X = pos.X + (font11.GetHeight * str.Length - font11.GetHeight / 2)
 
             str = "＝ Ｂ－２・ｅ"
-            e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+            e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
             ' Be = B − 2|e|. With B = 1.800 and e = ±0.300, Be is 1.200. The value printed below
             ' comes from 安定結果, not from this string.
             str = "＝" & Format(計算条件.擁壁形状.底幅, "#,##0.000") & "－2×" & Format(Math.Abs(計算結果.荷重集計.e), "#,##0.000")
             pos.Y = pos.Y + font11.GetHeight + 15
-            e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+            e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
 
             str = "＝" & Format(計算結果.安定結果.Be, "#,##0.000") & "m"
             pos.Y = pos.Y + font11.GetHeight + 15
-            e.Graphics.DrawString(str, font11, Brushes.Black, CType(pos, PointF), sf)
+            e.Graphics.DrawString(str, font11, Brushes.Black, pos, sf)
         End If
 
         pen.Dispose()
-        font20.Dispose()
         font16.Dispose()
         font14.Dispose()
         font11.Dispose()
@@ -437,7 +435,6 @@ Partial Module Module4
         Dim pos3 As New Point
 
         'フォント
-        Dim font11 As New Font("ＭＳ　ゴシック", 11)
         Dim font9 As New Font("ＭＳ　ゴシック", 10)
 
         '文字表示用書式フォーマット
@@ -446,15 +443,9 @@ Partial Module Module4
 
         Dim fs As Class1.形状
 
-        Dim wy As Single
         Dim k1 As Single
         Dim θ1 As Single
-        Dim θ As Single     '擁壁背面角
-        Dim θ4 As Single
-        Dim θ5 As Single    '盛土背面角
-        Dim θ6 As Single    '盛土上に作用する荷重の分布幅
 
-        wy = 30 '図面記述部分のｙ方向の余白
         ' Scale is page units per metre: the 2.5 m wall height becomes 200 units, about 2 inches.
         Dim Scale As Single = 80
 
@@ -469,12 +460,8 @@ Partial Module Module4
         fs.盛高 = 0.5   '盛土高 [m]
         fs.盛Ｎ = 1.5   '盛土法勾配 [-]
 
-        Dim pi As Single = Math.Atan(1) * 4 'π
+        Dim pi As Single = Math.PI 'π
 
-        θ = Math.Atan(fs.背Ｎ / 1)        '擁壁背面角
-        θ5 = Math.Atan(1 / fs.盛Ｎ)                '盛土背面角
-        θ6 = 120 / 180 * wy * (pi / 180)            '盛土上に作用する荷重の分布幅
-        θ4 = pi / 180
 
         '指向角(正面または部分図)
         Dim 指向角 As Short
@@ -608,24 +595,23 @@ Partial Module Module4
         ' m, e at 0.75 m and B/2 at 1.35 m.
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 3) / 2 * Scale
         pos3.Y = k1 + (5 + h) / 0.254F
-        e.Graphics.DrawString("ｄ", font9, Brushes.Black, CType(pos3, PointF), sf)
+        e.Graphics.DrawString("ｄ", font9, Brushes.Black, pos3, sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 3 + ((fs.底幅 / 2 - fs.底幅 / 3) / 2)) * Scale
-        e.Graphics.DrawString("ｅ", font9, Brushes.Black, CType(pos3, PointF), sf)
+        e.Graphics.DrawString("ｅ", font9, Brushes.Black, pos3, sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + (fs.底幅 / 2 + ((fs.底幅 - fs.底幅 / 2) / 2)) * Scale
-        e.Graphics.DrawString("Ｂ／２", font9, Brushes.Black, CType(pos3, PointF), sf)
+        e.Graphics.DrawString("Ｂ／２", font9, Brushes.Black, pos3, sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 / 2 * Scale
         pos3.Y = k1 + (10 + h) / 0.254F
-        e.Graphics.DrawString("Ｂ", font9, Brushes.Black, CType(pos3, PointF), sf)
+        e.Graphics.DrawString("Ｂ", font9, Brushes.Black, pos3, sf)
         pos3.X = e.PageSettings.Margins.Left + 15 / 0.254F + fs.底幅 / 2 * Scale
         ' Ｒ is placed at the top of the B/2 axis, not at the arrow's start.
         pos3.Y = k1 - 10 / 0.254F
-        e.Graphics.DrawString("Ｒ", font9, Brushes.Black, CType(pos3, PointF), sf)
+        e.Graphics.DrawString("Ｒ", font9, Brushes.Black, pos3, sf)
 
         pen2.Dispose()
         pen3.Dispose()
         pen4.Dispose()
 
-        font11.Dispose()
         font9.Dispose()
 
         sf.Dispose()

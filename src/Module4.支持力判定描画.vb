@@ -13,9 +13,6 @@ Partial Module Module4
         Dim pt2 As New Point
         Dim pt3 As New Point
         Dim p As New Pen(Brushes.Black, 1)
-        Dim f40 = New Font("ＭＳ　ゴシック", 20)
-        Dim f32 = New Font("ＭＳ　ゴシック", 16)
-        Dim f28 = New Font("ＭＳ　ゴシック", 14)
         Dim f22 = New Font("ＭＳ　ゴシック", 11)
         ' sf is shared by every DrawString and changed in place, so each call depends on the
         ' alignment left by the steps before it. Moving a draw call means setting Alignment and
@@ -25,7 +22,6 @@ Partial Module Module4
         sf.LineAlignment = StringAlignment.Near
 
         Dim pb As Brush
-        Dim pc As Color
         Dim str As String
 
         ' The printed form of the formula is chosen here by comparing |e| with B/6 and B/3 of the
@@ -504,9 +500,6 @@ Partial Module Module4
         ' The pen, fonts and StringFormat are created by this method and released here once all
         ' rows are drawn.
         p.Dispose()
-        f40.Dispose()
-        f32.Dispose()
-        f28.Dispose()
         f22.Dispose()
         sf.Dispose()
 

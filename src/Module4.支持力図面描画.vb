@@ -14,9 +14,7 @@ Partial Module Module4
         Dim Sp1 As New Point
         Dim Sp2 As New Point
         Dim Ep1 As New Point
-        Dim ArP As New Point
         Dim TitleFont As New Font("ＭＳ　ゴシック", 14)
-        Dim SubTitleFont As New Font("ＭＳ　ゴシック", 11)
         Dim MemoFont As New Font("ＭＳ　ゴシック", 10)
         Dim sf As New StringFormat
         Dim TextRise As Single = 10
@@ -24,7 +22,6 @@ Partial Module Module4
         Dim Memo1 As String
         Dim ｋ As Class1.形状
         Dim pi As Single
-        Dim Ｍｏｎ As Single = 30
         Dim Mz As Single
         ' One ｋ unit is drawn as 80 hundredths of an inch, so the 2.5 wall height becomes 200,
         ' that is 2 inches.
@@ -41,15 +38,7 @@ Partial Module Module4
         ｋ.背Ｎ = 0.3
         ｋ.盛高 = 0
         ｋ.盛Ｎ = 0
-        pi = Atan(1) * 4
-        Dim Attan As Single
-        Attan = Atan(ｋ.背Ｎ / 1)
-        Dim Attan2 As Single
-        Attan2 = Atan(1 / ｋ.盛Ｎ)
-        Dim A As Single
-        A = (2 / 3) * Ｍｏｎ * (pi / 180)
-        Dim Radian As Single
-        Radian = pi / 180
+        pi = Math.PI
         'タイトル
         sf.Alignment = StringAlignment.Near
         Sp1.X = e.PageSettings.Margins.Left + 39.37008F '必要な分（確認済み）
@@ -120,7 +109,7 @@ Partial Module Module4
         GrayPen.DashStyle = Drawing2D.DashStyle.DashDot
         e.Graphics.DrawLine(GrayPen, Sp1, Ep1)
 
-        ' pi is π (4 × atan 1), so this is 60° in radians.
+        ' pi is π, so this is 60° in radians.
         Mz = 60 * pi / 180
         ' The start point is 10 mm above the base and 10 / tan 60° ≈ 5.8 mm to the right, so the
         ' resultant arrow meets the base at B/3 at 60° from horizontal.
@@ -377,7 +366,6 @@ Partial Module Module4
         BlackPen.Dispose()
         BlackThinPen.Dispose()
         TitleFont.Dispose()
-        SubTitleFont.Dispose()
         MemoFont.Dispose()
         sf.Dispose()
     End Sub

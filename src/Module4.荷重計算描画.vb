@@ -16,7 +16,6 @@ Partial Module Module4
 
 
         Dim p1 As New Pen(Brushes.Black, 1)
-        Dim Font3 As New Font("ＭＳ　ゴシック", 20)
         Dim Font4 As New Font("ＭＳ　ゴシック", 16)
         Dim Font5 As New Font("ＭＳ　ゴシック", 14)
         Dim Font6 As New Font("ＭＳ　ゴシック", 11)
@@ -498,7 +497,6 @@ Partial Module Module4
         ' The pen, fonts and StringFormat are created on each call and released here. e.Graphics
         ' belongs to the print event and is left open.
         p1.Dispose()
-        Font3.Dispose()
         Font4.Dispose()
         Font5.Dispose()
         Font6.Dispose()

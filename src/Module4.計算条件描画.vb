@@ -2,8 +2,6 @@ Imports 重力式擁壁.Class1
 
 Partial Module Module4
 
-    Private f As Short
-
     ''' <summary>
     ''' Draws the design-conditions page at the page's top-left margin. Rows run top to bottom by
     ''' adding to p.Y, so the order of the blocks below is the order they appear on the page.
@@ -12,9 +10,7 @@ Partial Module Module4
 
         Dim p As Point = New Point
         '鉛筆
-        Dim blackPen As New Pen(Brushes.Black, 1)
         '文字設定
-        Dim fnt20 As New Font("ＭＳ　ゴシック", 20)
         Dim fnt16 As New Font("ＭＳ　ゴシック", 16)
         Dim fnt14 As New Font("ＭＳ　ゴシック", 14)
         Dim fnt11 As New Font("ＭＳ　ゴシック", 11)
@@ -295,8 +291,6 @@ Partial Module Module4
         End If
         ' The pen, fonts and format are made anew on each call, so they are released here.
         ' Brushes.Black is a shared brush and is not disposed.
-        blackPen.Dispose()
-        fnt20.Dispose()
         fnt16.Dispose()
         fnt14.Dispose()
         fnt11.Dispose()

@@ -12,9 +12,6 @@ Partial Module Module4
     Private Sub 計算条件描画２(ByRef 計算条件 As Class1.計算条件, ByRef e As PrintPageEventArgs)
 
         Dim 座標 As New Point
-        Dim 罫線 As New Pen(Brushes.Black, 1)
-        Dim フォント As New Font("ＭＳ　ゴシック", 20)
-        Dim フォント1 As New Font("ＭＳ　ゴシック", 16)
         Dim フォント2 As New Font("ＭＳ　ゴシック", 14)
         Dim フォント3 As New Font("ＭＳ　ゴシック", 11)
         Dim 文字位置 As New StringFormat
@@ -74,7 +71,6 @@ Partial Module Module4
         座標.Y = 座標.Y + フォント3.GetHeight + 15.0F
         e.Graphics.DrawString("設計水平震度：κh", フォント3, Brushes.Black, 座標, 文字位置)
 
-        地域区分 = Form1.地域区分CmbBox.Text
 
         文字位置.Alignment = StringAlignment.Far
         座標.X = e.PageSettings.Margins.Left + 295.27557F
@@ -135,9 +131,6 @@ Partial Module Module4
         e.Graphics.DrawString("擁壁の設計法と計算例　理工図書（右城　猛　著）", フォント3, Brushes.Black, 座標, 文字位置)
 
 
-        罫線.Dispose()
-        フォント.Dispose()
-        フォント1.Dispose()
         フォント2.Dispose()
         フォント3.Dispose()
         文字位置.Dispose()

@@ -8,8 +8,6 @@ Partial Module Module4
         Dim Point2 As New Point
         Dim Point3 As New Point
         Dim Pen1 As New Pen(Brushes.Black, 1)
-        Dim Font1 As New Font("ＭＳ　ゴシック", 20)
-        Dim Font11 As New Font("ＭＳ　ゴシック", 16)
         Dim Font2 As New Font("ＭＳ　ゴシック", 14)
         Dim Font3 As New Font("ＭＳ　ゴシック", 11)
         Dim StringFormat1 As New StringFormat
@@ -221,8 +219,6 @@ Partial Module Module4
         e.Graphics.DrawString(strFuhyoji, Font3, brsColor, Point1, StringFormat1)
 
         Pen1.Dispose()
-        Font1.Dispose()
-        Font11.Dispose()
         Font2.Dispose()
         Font3.Dispose()
         StringFormat1.Dispose()
